@@ -1,0 +1,443 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Index picks what is written and sFileName skips the dialog when it is not empty. WAVE
+    ''' indexes have the form "WAVE" + two-letter source code + optional seventh character, e.g.
+    ''' "WAVEXX" or "WAVEOPP".
+    ''' </summary>
+    Private Sub DataSave(ByVal Index As String, ByVal sFileName As String)
+        Dim i As Integer
+        Dim s As String '文字列
+        Dim returnValue As String = ""
+        Dim NoOfData As Integer
+        Dim XP As Double
+        ' Val gives 0 for empty or non-numeric text. The ALL and AMP loops then run from 0 to -1
+        ' and write only their headers.
+        NoOfData = Val(TextBox15.Text)
+        ' Any runtime error from here on jumps to Errhandle, which shows a message and restores
+        ' the cursor. This includes a bad index, a failed number conversion or a failed write.
+        On Error GoTo Errhandle
+        If sFileName <> "" Then
+            returnValue = sFileName
+        Else
+            With SaveFileDialog1
+                .RestoreDirectory = True                'ダイアログを閉じる前に現在のディレクトリ
+                '                                       を復元するようにする
+                .OverwritePrompt = True                 '既存のファイル名を指定したとき警告する
+                .Title = "Save Data As..."              'タイトル
+
+                ' This is a prefix match, so every "WAVE..." index shares the WTF filter.
+                If Mid(Index, 1, 4) = "WAVE" Then
+                    .Filter = "WTF(*.wtf)|" & "*.wtf"           'ファイルの種類
+                    .DefaultExt = "wtf"                        'デフォルト
+                    .FilterIndex = 1
+                ElseIf Index = "SCRIPT" Then
+                    .Filter = "TXT(*.txt)|" & "*.txt|" & "Data(*.dat)|" & "*.dat"           'ファイルの種類
+                    .DefaultExt = "txt"                        'デフォルト
+                    .FilterIndex = 1
+                Else
+                    .Filter = "CSV(*.csv)|" & "*.csv|" & "STA(*.sta)|" & "*.sta|" & "Data(*.dat)|" & "*.dat"           'ファイルの種類
+                    .DefaultExt = "csv"                        'デフォルト
+                    .FilterIndex = 1
+                    ' STATUS files open with the .sta filter preselected. Other CSV-type saves
+                    ' keep .csv.
+                    If Index = "STATUS" Then .FilterIndex = 2
+
+                End If
+                .AddExtension = True                    'ユーザーがファイル名を拡張子なしで入力した
+                '                                       とき、自動的に拡張子を付加する
+                'ダイアログボックスを表示する
+                If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    ' PULSER falls into the CSV filter branch above, but only a .wtf name is
+                    ' accepted here. Any other extension shows a message and skips to db9 with
+                    ' returnValue still empty, so nothing is saved.
+                    If Mid(Index, 1, 4) = "WAVE" Or Index = "PULSER" Then
+                        If System.IO.Path.GetExtension(.FileName) = ".wtf" Then returnValue = .FileName Else MsgBox("Can be use WTF only", , "Caution") : GoTo db9
+                    ElseIf Index = "SCRIPT" Then
+                        ' The extension test is an ordinary string comparison against the
+                        ' lower-case forms listed.
+                        If System.IO.Path.GetExtension(.FileName) = ".txt" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then returnValue = .FileName Else MsgBox("Can be use TXT,DAT only", , "Caution") : GoTo db9
+                    Else
+                        If System.IO.Path.GetExtension(.FileName) = ".csv" Or System.IO.Path.GetExtension(.FileName) = ".sta" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then returnValue = .FileName Else MsgBox("Can be use TXT,CSV DAT only", , "Caution") : GoTo db9
+                    End If
+                End If
+                ' This also runs when the dialog is not confirmed. The check at db9 is what stops
+                ' the save when no usable name came back.
+                returnValue = .FileName
+            End With
+db9:
+            ' An empty name or a bare wildcard pattern such as "*.csv" ends the save here. The
+            ' title bar shows the file name only on this interactive path. With a caller-supplied
+            ' name the title is left unchanged.
+            If returnValue = "" Or returnValue = "*.csv" Or returnValue = "*.wtf" Or returnValue = "*.sta" Or returnValue = "*.dat" Or returnValue = "*.txt" Then Exit Sub Else Me.Text = "Pulser to Receiver /　送信から受信まで file=" & returnValue
+
+        End If
+
+        ' The wait cursor and Refresh make the busy state visible before the text is built on the
+        ' UI thread.
+        Cursor = Cursors.WaitCursor
+        Refresh()
+        If Mid(Index, 1, 4) = "WAVE" Then
+            s = "<<TimeFunction>>" & vbCrLf
+            s = s & "#Waveform Generated by DemoLab P to R" & vbCrLf
+            s = s & "#" & vbCrLf
+            s = s & "# Data Number/Cycle =" & Str(NoOfDataOfOneWave) & vbCrLf
+            s = s & "# Number of Cycle=" & TextBox15.Text & vbCrLf
+            ' The sample count line follows the '#' comment lines, e.g. 256 samples per cycle and
+            ' "4" cycles gives 1024.
+            s = s & Format(NoOfDataOfOneWave * Val(TextBox15.Text), "0") & vbCrLf
+            ' Mid returns "" when Index has only six characters, so "WAVEXX" writes the raw
+            ' samples just like "WAVEXXP".
+            If Mid(Index, 7, 1) = "P" Or Mid(Index, 7, 1) = "" Then
+                ' The WTF body has one value per line with six decimals, and the count matches the
+                ' header line above.
+                For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
+                    If Mid(Index, 5, 2) = "XX" Then
+                        s = s & Format(XX(i), "0.000000") & vbCrLf
+                    ElseIf Mid(Index, 5, 2) = "OP" Then
+                        s = s & Format(XOP(i), "0.000000") & vbCrLf
+                    ElseIf Mid(Index, 5, 2) = "DO" Then
+                        s = s & Format(XDO(i), "0.000000") & vbCrLf
+                    ElseIf Mid(Index, 5, 2) = "CO" Then
+                        s = s & Format(XCO(i), "0.000000") & vbCrLf
+                    ElseIf Mid(Index, 5, 2) = "AI" Then
+                        s = s & Format(XAI(i), "0.000000") & vbCrLf
+                    End If
+                Next
+            Else
+                ' Any other seventh character writes the running sum instead of the samples. For
+                ' example, 0.1, 0.2, -0.1 are written as 0.1, 0.3, 0.2.
+                XP = 0
+                For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
+                    If Mid(Index, 5, 2) = "XX" Then
+                        XP = XP + XX(i)
+                    ElseIf Mid(Index, 5, 2) = "OP" Then
+                        XP = XP + XOP(i)
+                    ElseIf Mid(Index, 5, 2) = "DO" Then
+                        XP = XP + XDO(i)
+                    ElseIf Mid(Index, 5, 2) = "CO" Then
+                        XP = XP + XCO(i)
+                    ElseIf Mid(Index, 5, 2) = "AI" Then
+                        XP = XP + XAI(i)
+                    End If
+                    s = s & Format(XP, "0.000000") & vbCrLf
+                Next
+            End If
+        ElseIf Index = "SCRIPT" Then
+            ' Non-WAVE files end lines with a bare CR, while WAVE files use CR LF.
+            s = "DemoLab P to R Script File =," & returnValue & vbCr
+            s = s & "Date:," & Now.ToString & vbCr
+            ' The control text is wrapped between identical markers, so its content can span
+            ' several lines.
+            s = s & "##-ControlText-##" & TextBox43.Text & "##-ControlText-##" + vbCr
+        ElseIf Index = "STATUS" Then
+            ' Each STATUS line is a label, a comma and a value. Adding new entries at the end
+            ' keeps the position of existing lines unchanged.
+            s = "DemoLab P to R Data File =," & returnValue & vbCr
+            s = s & "Date:," & Now.ToString & vbCr
+            s = s & "Pulser Type:," & sFuncType & vbCr
+            s = s & "Data Number/Cycle =," & Str(NoOfDataOfOneWave) & vbCr
+            s = s & "Number Cycle=," & TextBox15.Text & vbCr
+            s = s & "Large Scale=," & TextBox27.Text & vbCr
+            s = s & "Disp.Delay=," & TextBox25.Text & vbCr
+            s = s & "Calc.Repete=," & TextBox26.Text & vbCr
+            s = s & "Duty of Sqr.=," & TextBox37.Text & vbCr
+            s = s & "Rise Time tr.=," & TextBox31.Text & vbCr
+            s = s & "Rise Time tf.=," & TextBox32.Text & vbCr
+            s = s & "toff=," & TextBox24.Text & vbCr
+            s = s & "Zo*Co =," & TextBox13.Text & vbCr
+            s = s & "Co*Zin =," & TextBox14.Text & vbCr
+            s = s & "# of cycles =," & TextBox17.Text & vbCr
+            s = s & "Backing V =," & TextBox18.Text & vbCr
+            s = s & "Backing Z =," & TextBox19.Text & vbCr
+            s = s & "Backing t =," & TextBox20.Text & vbCr
+            s = s & "Xtal V =," & TextBox1.Text & vbCr
+            s = s & "Xtal Z =," & TextBox2.Text & vbCr
+            s = s & "Xtal t =," & TextBox3.Text & vbCr
+            s = s & "Xtal t2 =," & TextBox28.Text & vbCr
+            s = s & "Delay V =," & TextBox6.Text & vbCr
+            s = s & "Delay Z =," & TextBox5.Text & vbCr
+            s = s & "Delay t =," & TextBox4.Text & vbCr
+            s = s & "Delay t2 =," & TextBox29.Text & vbCr
+            s = s & "Couplant V =," & TextBox9.Text & vbCr
+            s = s & "Couplant Z =," & TextBox8.Text & vbCr
+            s = s & "Couplant t =," & TextBox7.Text & vbCr
+            s = s & "Couplant t2 =," & TextBox30.Text & vbCr
+            s = s & "Object V =," & TextBox12.Text & vbCr
+            s = s & "Object Z =," & TextBox11.Text & vbCr
+            s = s & "Object t =," & TextBox10.Text & vbCr
+            s = s & "Auto Gain =,"
+            If CheckBox2.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Gain Gen.Press=," & TextBox40.Text & vbCr
+            s = s & "Gain Out Press.=," & TextBox21.Text & vbCr
+            s = s & "Gain from Delay=," & TextBox22.Text & vbCr
+            s = s & "Gain from Couplant=," & TextBox23.Text & vbCr
+            s = s & "Gain to Couplant=," & TextBox33.Text & vbCr
+            s = s & "Gain to Delay=," & TextBox34.Text & vbCr
+            s = s & "Gain to X'tal=," & TextBox35.Text & vbCr
+            s = s & "Gain Amp Input=," & TextBox36.Text & vbCr
+            s = s & "Ideal Backing =,"
+            If CheckBox1.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "X'tal 2nd.=,"
+            If CheckBox7.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Delay 2nd.=,"
+            If CheckBox8.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Couplant 2nd.=,"
+            If CheckBox6.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Use all=,"
+            If RadioButton7.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Delay Only=,"
+            If RadioButton8.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Not Use=,"
+            If RadioButton9.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Attenuation of object =,"
+            If CheckBox13.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Att/Distribution A=," & TextBox38.Text & vbCr
+            s = s & "Att/Distribution B=," & TextBox39.Text & vbCr
+            s = s & "B/(A+B) =," & TextBox41.Text & vbCr
+            s = s & "Delay/Couplant=,"
+            If CheckBox10.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Abs of Peek=,"
+            If CheckBox11.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Show Process=,"
+            If CheckBox15.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "FFT ON=,"
+            If CheckBox4.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "LOG/LINER=,"
+            If CheckBox9.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "vs. Fkixed=,"
+            If CheckBox12.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Invert Amp.input=,"
+            If CheckBox16.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Duration =," & TextBox16.Text & vbCr
+            s = s & "Differential at Amp.input=,"
+            If CheckBox17.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Ideal Backing for 2nd.X'tal=,"
+            If CheckBox19.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            ' SelectedIndex is -1 when nothing is selected, and Str writes it as "-1".
+            s = s & "Chart#11 selected=," & Str(ListBox1.SelectedIndex) & vbCr
+            s = s & "Chart#12 selected=," & Str(ListBox2.SelectedIndex) & vbCr
+            s = s & "Material Ratio=," & TextBox44.Text & vbCr
+            s = s & "Binominal Distribution selected =,"
+            If RadioButton20.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Standard Distribution selected =,"
+            If RadioButton17.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Burst Pulser Selected =,"
+            If RadioButton22.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "FFT Auto Gain Rink=,"
+            If CheckBox20.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Distribution fixed ,"
+            If CheckBox21.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Add Lines ,"
+            If CheckBox14.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "No Comments ,"
+            If CheckBox5.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "FFT Window Type= ," & FFTwinType & vbCr
+            s = s & "Amp LP Filter = ," & AMPfil & vbCr
+            s = s & "X'mit Cable = ," & TextBox46.Text & vbCr
+            s = s & "Rcv. Cable  = ," & TextBox51.Text & vbCr
+            s = s & "X'mit Cable Used = ,"
+            If CheckBox28.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Rcv. Cable Used = ,"
+            If CheckBox29.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Ref at pulser = ," & TextBox47.Text & vbCr
+            s = s & "Ref at transducer = ," & TextBox48.Text & vbCr
+            s = s & "Ref at transducer(Receive) = ," & TextBox49.Text & vbCr
+            s = s & "Ref at Amp. = ," & TextBox50.Text & vbCr
+            s = s & "Number of Layers = ," & TextBox52.Text & vbCr
+            s = s & "Use Source wave from Object = ,"
+            If CheckBox22.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Add input to output(delay distr.) = ,"
+            If CheckBox23.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Extend Source curve = ,"
+            If CheckBox24.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "FFT LPF = ,"
+            If CheckBox25.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "LPF freq = ," & TextBox53.Text & vbCr
+            s = s & "FFT HPF = ,"
+            If CheckBox26.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "HPF freq = ," & TextBox54.Text & vbCr
+            s = s & "CONV.Filter = ,"
+            If CheckBox27.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Filter freq = ," & TextBox55.Text & vbCr
+            s = s & "CONV.FilterType = ,"
+            ' These four buttons each append a value with its own line end. With none checked, the
+            ' next label continues on this line.
+            If RadioButton26.Checked Then s = s & "AVE" & vbCr
+            If RadioButton27.Checked Then s = s & "RC" & vbCr
+            If RadioButton28.Checked Then s = s & "Sav." & vbCr
+            If RadioButton29.Checked Then s = s & "DIFF." & vbCr
+            ' This stores the vertical position of the comment box, not its text.
+            s = s & "commentbox," & Str(TextBox42.Top) & vbCr
+            ' Str on a text box value first converts the text to a number. Non-numeric text raises
+            ' an error before anything is written, and the handler reports it.
+            s = s & "XtalZ2=," & Str(TextBox60.Text) & vbCr
+            s = s & "DelayZ2=," & Str(TextBox61.Text) & vbCr
+            s = s & "CouplantZ2=," & Str(TextBox62.Text) & vbCr
+            s = s & "Use Recever Z=,"
+            If CheckBox31.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "XtalZ2=," & Str(TextBox62.Text) & vbCr
+            s = s & "Textbox4.enabled=,"
+            If TextBox4.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox7.enabled=,"
+            If TextBox7.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox28.enabled=,"
+            If TextBox28.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox29.enabled=,"
+            If TextBox29.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox30.enabled=,"
+            If TextBox30.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox63.enabled=,"
+            If TextBox63.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Textbox18.enabled=,"
+            If TextBox18.Enabled Then s = s & "True" Else s = s & "False"
+            s = s & vbCr
+            s = s & "Electrode Z = ," & TextBox67.Text & vbCr
+            ' The λ in this label is the reason STATUS files are written with the default encoding
+            ' rather than ASCII.
+            s = s & "Electrode λ = ," & TextBox68.Text & vbCr
+            s = s & "Toff ON/OFF = ,"
+            If CheckBox33.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Receive Only Option = ,"
+            If ReceveOnlyToolStripMenuItem.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Refrection in Backing = ,"
+            If RefrectionInBackingBToolStripMenuItem.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Negative Current Satulation = ," & TextBox69.Text & vbCr
+            s = s & "Positive Current Satulation = ," & TextBox70.Text & vbCr
+            s = s & "Use Current Satulation  = ,"
+            If CheckBox34.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "FFT/RC Filter  = ,"
+            If CheckBox35.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "ddB/12dB RC Filter  = ,"
+            If CheckBox36.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Asymm.Pulser  = ,"
+            If ToolStripMenuItem31.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Asymm.Pulser Level = ," & TextBox71.Text & vbCr
+            s = s & "Integration Source Wave  = ,"
+            If CheckBox37.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Add Under/Over shoot  = ,"
+            If CheckBox38.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Use Absorb Kick Back  = ,"
+            If CheckBox39.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Absorb Positive Kick Back = ," & TextBox72.Text & vbCr
+            s = s & "Absorb Negative Kick Back = ," & TextBox73.Text & vbCr
+            s = s & "Drive Duty  = ,"
+            If CheckBox40.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Period fo Drive Duty = ," & TextBox74.Text & vbCr
+            s = s & "D=1/Quality Factor = ," & TextBox56.Text & vbCr
+            s = s & "Use Quality Factor = ,"
+            If CheckBox30.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Add 1st and 2nd Backing Echo = ,"
+            If CheckBox42.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Velocity Distribution of Rec.Backing = ," & TextBox76.Text & vbCr
+            s = s & "Thickness of Rec.Backing = ," & TextBox78.Text & vbCr
+            s = s & "Use Poison for X'mit = ,"
+            If CheckBox43.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Use Poison for Rcv. = ,"
+            If CheckBox44.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Use Electrode = ,"
+            If CheckBox45.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Electrode Z2 = ," & TextBox77.Text & vbCr
+            s = s & "Electrode λ2 = ," & TextBox79.Text & vbCr
+            s = s & "Time Const after Drive Off = ," & TextBox81.Text & vbCr
+            s = s & "Zo*Co2 = ," & TextBox59.Text & vbCr
+            s = s & "Use Zo*Co2 = ,"
+            If CheckBox46.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Use Amp. Saturation = ,"
+            If CheckBox47.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Amp Saturatiuon Neg. = ," & TextBox82.Text & vbCr
+            s = s & "Amp Saturatiuon Pos. = ," & TextBox83.Text & vbCr
+            If RadioButton33.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            s = s & "Electrode Z2 = ," & TextBox77.Text & vbCr
+            s = s & "Use Velocity Disp. in  X'tal. Saturation = ,"
+            If CheckBox41.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+
+            ' This writes seven numbered entries, 143 to 149, with empty values.
+            For i = 143 To 149
+                s = s & Str(i) & ": , " & vbCr
+            Next
+            ' Control text and the comment are saved only when isDebug is set.
+            If isDebug Then
+                If CheckBox18.Checked Then s = s & "##-ControlText-##" & TextBox43.Text & "##-ControlText-##" + vbCr
+                ' The comment is skipped when it is empty or still reads "comment".
+                If TextBox42.Text <> "comment" And TextBox42.Text <> "" Then s = s & "#-#Comment#-#" & TextBox42.Text & "#-#Comment#-#" & vbCr
+            End If
+        ElseIf Index = "PULSER" Then
+            s = "Pulser Wave Data File =," & returnValue & vbCr
+            s = s & "Data Number/Cycle =," & Str(NoOfDataOfOneWave) & vbCr
+            s = s & "Number Cycle=," & TextBox15.Text & vbCr
+            For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
+                ' Str puts a leading space before non-negative numbers, so fields after each comma
+                ' begin with a space.
+                s = s & Str(i) & " , " & Str(XX(i)) & vbCr
+            Next
+        ElseIf Index = "FFTS" Then
+            ' Only the first half of the spectrum is written. For example, FFTN 1024 gives 512
+            ' rows, numbered 0 to 511.
+            s = "FFT Data total= ," & Str(FFTN / 2) & vbCr
+            s = s & ("No.  , FFT1x , FFT1y , FFT1sp , FFT2x , FFT2y , FFT2sp" & vbCr)
+            For i = 0 To FFTN / 2 - 1
+                s = s & Str(i) & " , " & Str(FFT1x(i)) & " , " & Str(FFT1y(i)) & " , " & Str(FFT1sp(i)) & " , " & Str(FFT2x(i)) & " , " & Str(FFT2y(i)) & " , " & Str(FFT2sp(i)) & vbCr
+            Next
+        ElseIf Index = "PEEKS" Then
+            s = "Saved Peeks :" & sPeekType & vbCr
+            s = s & ("No.Pos  , Pulser Intl. , After CR , Internal Press. , from X'tal , from Delay , from Couplant , to Couplant , to Delay , to X'tal , X'tal Intg. , after CR ," & " =AMP Input" & vbCr)
+            ' The positive and negative peak tables each have iCurveDotNumber rows, listed one
+            ' after the other under their own headers.
+            For i = 0 To iCurveDotNumber - 1
+                s = s & Str(i) & " , " & Str(PPXX(i)) & " , " & Str(PPXCR(i)) & " , " & Str(PPXIP(i)) & " , " & Str(PPXOP(i)) & " , " & Str(PPXDO(i)) & " , " & Str(PPXCO(i)) & " , " & Str(PPXCI(i)) & " , " & Str(PPXDI(i)) & " , " & Str(PPXXI(i)) & " , " & Str(PPXII(i)) & " , " & Str(PPXAI(i)) & vbCr
+            Next
+            s = s & ("No.Neg  , Pulser Intl. , After CR , Internal Press. , from X'tal , from Delay , from Couplant , to Couplant , to Delay , to X'tal , X'tal Intg. , after CR ," & " =AMP Input" & vbCr)
+            For i = 0 To iCurveDotNumber - 1
+                s = s & Str(i) & " , " & Str(NPXX(i)) & " , " & Str(NPXCR(i)) & " , " & Str(NPXIP(i)) & " , " & Str(NPXOP(i)) & " , " & Str(NPXDO(i)) & " , " & Str(NPXCO(i)) & " , " & Str(NPXCI(i)) & " , " & Str(NPXDI(i)) & " , " & Str(NPXXI(i)) & " , " & Str(NPXII(i)) & " , " & Str(NPXAI(i)) & vbCr
+            Next
+        ElseIf Index = "ALL" Then
+            s = "ALL Data of P to R" & vbCr
+            s = s & ("No.  , Pulser Intl. , After CR , Internal Press. , from X'tal , from Delay , from Couplant , to Couplant , to Delay , to X'tal , X'tal Intg. , after CR ," & " =AMP Input" & vbCr)
+            ' The row count is samples per cycle times the cycle count read at the start, the same
+            ' count used for WAVE files.
+            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfData - 1
+                s = s & Str(i) & " , " & Str(XX(i)) & " , " & Str(XCR(i)) & " , " & Str(XIP(i)) & " , " & Str(XOP(i)) & " , " & Str(XDO(i)) & " , " & Str(XCO(i)) & " , " & Str(XCI(i)) & " , " & Str(XDI(i)) & " , " & Str(XXI(i)) & " , " & Str(XII(i)) & " , " & Str(XAI(i)) & vbCr
+            Next
+        ElseIf Index = "AMP" Then
+            s = "Amp input of P to R" & vbCr
+            s = s & ("No.  , Amp.Input" & vbCr)
+            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfData - 1
+                s = s & Str(i) & " , " & Str(XAI(i)) & vbCr
+            Next
+        Else : GoTo db99
+        End If
+        ' The first write replaces any existing file and the second appends a trailer line. WAVE
+        ' text ends in CR LF, so its trailer starts on a fresh line.
+        If Mid(Index, 1, 4) = "WAVE" Then
+            ' WTF files are written as ASCII, and any non-ASCII character would not survive.
+            My.Computer.FileSystem.WriteAllText(returnValue, s, False, System.Text.Encoding.ASCII)
+            My.Computer.FileSystem.WriteAllText(returnValue, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True, System.Text.Encoding.ASCII)
+        Else : My.Computer.FileSystem.WriteAllText(returnValue, s, False)
+            My.Computer.FileSystem.WriteAllText(returnValue, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True)
+        End If
+' An Index that matches no branch jumps here and writes nothing. Only the cursor is restored.
+db99:
+        Cursor = Cursors.Default
+Finish:
+        Exit Sub '正常終了
+' The handler is also the only exit after an error, so it must restore the cursor itself.
+Errhandle:
+        'エラー処理
+        If Err.Number <> 0 Then
+            ' Err.Source and Err.Description come from the failing call, e.g. a file that is
+            ' locked or a path that is not valid.
+            s = "Error # " & Str(Err.Number) & " was generated by " & Err.Source & vbCrLf & Err.Description
+            MsgBox(s, MsgBoxStyle.Information, "Error")
+        End If
+        Cursor = Cursors.Default
+    End Sub
+
+End Class
