@@ -1,0 +1,55 @@
+Public Class FunctionsTests
+
+    <Fact>
+    Public Sub DrawDataMarksTheTraceAndLeavesTheMarginsClear()
+        Dim pic As New PictureBox With {.Size = New Size(200, 120), .BackColor = Color.White}
+        Dim x(400) As Double
+        Functions1.FuncGenerate("SIN", 300, 0, 2, 1, 0, 0, 0, x, 100, 0, 0, 0.5, 0, False)
+        Functions1.DrawData(pic, x, 0, 300, 100, Color.Blue, 1.0, -1.0, "Source")
+        Dim bmp As Bitmap = pic.Image
+        Dim traced As Integer = 0
+        For px = 20 To 179
+            For py = 20 To 99
+                If bmp.GetPixel(px, py).ToArgb() = Color.Blue.ToArgb() Then traced += 1
+            Next
+        Next
+        Assert.True(traced > 100)
+        For px = 0 To 199
+            For py = 0 To 119
+                If px < 19 OrElse px > 180 OrElse py < 19 Then
+                    Assert.NotEqual(Color.Blue.ToArgb(), bmp.GetPixel(px, py).ToArgb())
+                End If
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CalcFFTFindsTheSineBinAndInvertsBack()
+        Const N As Integer = 64
+        Dim x(N) As Double, y(N) As Double, orig(N) As Double
+        For i = 0 To N - 1
+            x(i) = Math.Sin(2 * Math.PI * 5 * i / N) + 0.3 * Math.Cos(2 * Math.PI * 9 * i / N)
+            orig(i) = x(i)
+        Next
+        mdFFT.calcFFT(x, y, N, 1)
+        Dim best As Integer = 1
+        For k = 1 To N \ 2
+            If Math.Sqrt(x(k) ^ 2 + y(k) ^ 2) > Math.Sqrt(x(best) ^ 2 + y(best) ^ 2) Then best = k
+        Next
+        Assert.Equal(5, best)
+        Assert.Equal(N / 2, Math.Sqrt(x(5) ^ 2 + y(5) ^ 2), 6)
+        mdFFT.calcFFT(x, y, N, -1)
+        For i = 0 To N - 1
+            Assert.Equal(orig(i), x(i), 9)
+            Assert.Equal(0.0, y(i), 9)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DistributionsMatchValuesWorkedByHand()
+        Assert.Equal(0.375, Functions1.BinominalDistribution(4, 2, 0.5), 12)
+        Assert.Equal(2 * Math.Exp(-2), Functions1.PoisonDistribution(2, 1), 12)
+        Assert.Equal(-1.0, Functions1.PoisonDistribution(0.5, 1))
+        Assert.Equal(0.5, Functions1.HypergeometricDistribution(10, 4, 3, 1), 12)
+    End Sub
+End Class
