@@ -908,7 +908,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ＦｉｌｅToolStripMenuItem, Me.ToolStripMenuItem6, Me.ToolStripMenuItem4, Me.ＨｅｌｐToolStripMenuItem, Me.ZenlaRelLabsCoLtdToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ＦｉｌｅToolStripMenuItem, Me.ToolStripMenuItem6, Me.ToolStripMenuItem4, Me.ＨｅｌｐToolStripMenuItem, Me.DalriNexCoLtdToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(2060, 24)

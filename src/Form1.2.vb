@@ -335,7 +335,7 @@ Partial Public Class Form1
         Me.EnglishToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.JapaneseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VersionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DorviVelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DalriNexCoLtdToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PictureBox9 = New System.Windows.Forms.PictureBox()
         Me.PictureBox10 = New System.Windows.Forms.PictureBox()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()

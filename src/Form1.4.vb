@@ -169,7 +169,7 @@ myError:
     End Sub
 
     '--------DRAGS----------------------------
-    Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
         Dim sArr() As String
         Dim [String] As String
         sArr = DirectCast(e.Data.GetData("FileDrop", False), String())
@@ -178,7 +178,7 @@ myError:
         DataOpen("STATUS", [String])
     End Sub
 
-    Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
             e.Effect = DragDropEffects.All
         Else
@@ -187,7 +187,7 @@ myError:
     End Sub
 
     '---------EXIT-------------------
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         DataSave("STATUS", Environment.CurrentDirectory.ToString & "\Last.ini")
     End Sub

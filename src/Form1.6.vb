@@ -53,7 +53,7 @@ Partial Public Class Form1
         CalcAndDisp()
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If bStartUpFlg = True Then Exit Sub
         ' Panes are resized before DisplayGraphs so the graphs are drawn at the new sizes.
         FormSizePosAdjust(150)

@@ -663,4 +663,8 @@ Partial Public Class Form1
         DataSave(Index, "")
     End Sub
 
+    Private Sub DataOpen(ByVal Index As String)
+        DataOpen(Index, "")
+    End Sub
+
 End Class

@@ -302,9 +302,9 @@ Start:
 
             sta(0) = Mid(Read, 1, InStr(Read, ",") - 1)
 
-            ' Only the first 10 characters are compared. They read "iSL P to R" for both script
+            ' Only the first 10 characters are compared. They read "DemoLab P " for both script
             ' and data files, so either type passes here and in the STATUS check.
-            If Mid(sta(0), 1, 10) <> Mid("iSL P to R Script File", 1, 10) Then
+            If Mid(sta(0), 1, 10) <> Mid("DemoLab P to R Script File", 1, 10) Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
                 GoTo Exit_Renamed
             End If
@@ -322,7 +322,7 @@ Start:
 
         ElseIf Index = "STATUS" Then
             sta(0) = Mid(Read, 1, InStr(Read, ",") - 1)
-            If Mid(sta(0), 1, 10) <> Mid("iSL P to R Data File =", 1, 10) Then
+            If Mid(sta(0), 1, 10) <> Mid("DemoLab P to R Data File =", 1, 10) Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
                 GoTo Exit_Renamed
             End If

@@ -210,7 +210,7 @@ Partial Public Class Form1
     ''' </summary>
     Dim isDebug As Boolean
     Dim isFocedGraphBackColor As Boolean        ''++20140811 (A) display graph back color from left/right 1.0.0.66->1.0.0.67
-    Dim bStartUpFlg As Boolean                  ''++20140819 (A) Load MATERIAL file once startup ver1.0.0.69
+    Dim bStartUpFlg As Boolean = True                ''++20140819 (A) Load MATERIAL file once startup ver1.0.0.69
 
     ''' <summary>
     ''' bOnWriteGraph starts False and stays so until code sets it. It keeps its value across
@@ -466,7 +466,7 @@ Partial Public Class Form1
 
     '--- 20090916_1
     ' FFT関連の追加変数
-    Dim FFTrange As Integer                                     '-- 解析対象として使用するデータ数
+    Dim FFTrange As Integer = 4                                 '-- 解析対象として使用するデータ数
     '-- FFT用のデータ長
     Dim FFTN As Integer
     ''' <summary>
