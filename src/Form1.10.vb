@@ -13,7 +13,7 @@ Partial Public Class Form1
         Dim sTextData As String = ""
 
         ' bStartUpFlg stays True for the whole script run. It is dropped only while CalcAndDisp
-        ' runs and is cleared at the end. An exception from any step leaves it True, because
+        ' or AutoGain runs and is cleared at the end. An exception from any step leaves it True, because
         ' nothing here resets it on error.
         bStartUpFlg = True
         ' Deletes every CR and joins the text on either side, so "A:1,<CR><LF>B:2," becomes
@@ -77,7 +77,9 @@ Partial Public Class Form1
                 Else
                     CheckBox2.Checked = False
                 End If
+                bStartUpFlg = False
                 AutoGain(Mid(Trim(sItem), 9, 1))
+                bStartUpFlg = True
             End If
             If Trim(sItem) = "FFTLink" Then
                 If Trim(sTextData) = "ON" Then

@@ -131,8 +131,8 @@ Partial Public Class Form1
         ' stores the max and min of XAI at index NC. Example: 100 samples per wave sweeps NC from
         ' 25 to 400, so FFT2x and FFT2y need more than 400 entries.
         For NC = CInt(CInt(NoOfDataOfOneWave) / 4) To (NoOfDataOfOneWave) * 4
-            Array.Clear(XCI, 0, xScale * NoOfDataOfOneWave)
-            Call FuncGenerate("GAUSIANSIN", maxdata, 0, n, Th, 0, 0, 0, XCI, NC, 0, 0, 0, zp, CheckBox38.Checked)
+            Array.Clear(XCI, 0, XCI.Length)
+            Call FuncGenerate("GAUSIANSIN", maxdata, 0, xScale, Th, 0, 0, 0, XCI, NC, 0, 0, 0, zp, CheckBox38.Checked)
 
             Call CalcDelayInput()
             Call DispDelayInput()

@@ -601,8 +601,8 @@ Partial Public Class Form1
         ' the points after them are padding.
         nyquist = NoOfDataOfOneWave * repeats
 
-        Array.Clear(FFT1y, 0, nowdiv - 1)
-        Array.Clear(FFT1x, 0, nowdiv - 1)
+        Array.Clear(FFT1y, 0, nowdiv)
+        Array.Clear(FFT1x, 0, nowdiv)
         ' The case numbers follow ListBox1's item order from Form1_Load, so 3 "Out.X'tal" copies
         ' XOP. Reorder the list and these cases together.
         Select Case ListBox1.SelectedIndex

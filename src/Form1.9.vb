@@ -16,6 +16,7 @@ Partial Public Class Form1
         Dim Tmp As Double
 
         Titles = ""
+        Call AllocateArrays()   '読み込み先の配列は、まだ計算していなければ Nothing
 
 
         Dim TypeSource As String = "STD"

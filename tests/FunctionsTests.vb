@@ -52,4 +52,14 @@ Public Class FunctionsTests
         Assert.Equal(-1.0, Functions1.PoisonDistribution(0.5, 1))
         Assert.Equal(0.5, Functions1.HypergeometricDistribution(10, 4, 3, 1), 12)
     End Sub
+
+    <Fact>
+    Public Sub CalcRCfilterStepRisesWithItsTimeConstant()
+        Dim x(300) As Double, y(300) As Double
+        For i = 1 To 300 : x(i) = 1 : Next
+        Module0.CalcRCfilter(Math.Exp(-1 / 50.0), 301, x, y)
+        Assert.Equal(0.0, y(0))
+        Assert.Equal(1 - Math.Exp(-50 / 50.0), y(50), 9)
+        Assert.Equal(1 - Math.Exp(-300 / 50.0), y(300), 9)
+    End Sub
 End Class
