@@ -228,7 +228,7 @@ Partial Public Class Form1
                     CheckBox45.Checked = False
                 End If
             End If
-            If Trim(sItem) = "Toff" Then
+            If Trim(sItem) = "Toff" Or Trim(sItem) = "Zoff" Then
                 If Trim(sTextData) = "ON" Then
                     CheckBox33.Checked = True
                 Else
@@ -342,14 +342,11 @@ Partial Public Class Form1
             If Trim(sItem) = "Duty" Then
                 TextBox37.Text = sTextData
             End If
-            If Trim(sItem) = "Zoff" Then
+            If Trim(sItem) = "Zofft" Then
                 TextBox24.Text = sTextData
             End If
             If Trim(sItem) = "tr" Then
                 TextBox31.Text = sTextData
-            End If
-            If Trim(sItem) = "Zofft" Then
-                TextBox32.Text = sTextData
             End If
             ' "Zo*Co" and "Zo*Co2" are separate exact matches, as are "Zoff" and "Zofft". Adding a
             ' suffix never triggers the shorter item.
@@ -483,22 +480,22 @@ Partial Public Class Form1
                 TextBox75.Text = sTextData
             End If
             If Trim(sItem) = "CableTI" Then
-                TextBox46.Text = sTextData
-            End If
-            If Trim(sItem) = "CableTO" Then
                 TextBox47.Text = sTextData
             End If
-            If Trim(sItem) = "CableTL" Then
+            If Trim(sItem) = "CableTO" Then
                 TextBox48.Text = sTextData
             End If
+            If Trim(sItem) = "CableTL" Then
+                TextBox46.Text = sTextData
+            End If
             If Trim(sItem) = "CableRI" Then
-                TextBox51.Text = sTextData
+                TextBox49.Text = sTextData
             End If
             If Trim(sItem) = "CableRO" Then
                 TextBox50.Text = sTextData
             End If
             If Trim(sItem) = "CableRL" Then
-                TextBox49.Text = sTextData
+                TextBox51.Text = sTextData
             End If
             If Trim(sItem) = "StrtSatulation" Then
                 TextBox69.Text = sTextData

@@ -449,10 +449,10 @@ Partial Public Class Form1
         result = InputBox("Quality factor?" + vbCr + "1.1...100", "", Str(1 / Val(TextBox56.Text)))
 
         If IsNumeric(result) = False Then Exit Sub
-        If Val(TextBox56.Text) < 0.01 Then Exit Sub
 
         ' A quality factor from 1.1 to 100 corresponds to TextBox56 from about 0.909 down to 0.01.
-        If 1 / Val(TextBox56.Text) > 100 Or 1 / Val(TextBox56.Text) < 1.1 Then Exit Sub
+        If Val(result) > 100 Or Val(result) < 1.1 Then Exit Sub
+        TextBox56.Text = Format(1 / Val(result), "0.0000")
 
         If ToolStripMenuItem39.Checked = True Then
             If MsgBox("Use Quality Factor of X'tal?", MsgBoxStyle.YesNo, "select") = vbNo Then

@@ -28,7 +28,7 @@ Partial Public Class Form1
                 .Title = "Save Data As..."              'タイトル
 
                 ' This is a prefix match, so every "WAVE..." index shares the WTF filter.
-                If Mid(Index, 1, 4) = "WAVE" Then
+                If Mid(Index, 1, 4) = "WAVE" Or Index = "PULSER" Then
                     .Filter = "WTF(*.wtf)|" & "*.wtf"           'ファイルの種類
                     .DefaultExt = "wtf"                        'デフォルト
                     .FilterIndex = 1
@@ -49,9 +49,8 @@ Partial Public Class Form1
                 '                                       とき、自動的に拡張子を付加する
                 'ダイアログボックスを表示する
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    ' PULSER falls into the CSV filter branch above, but only a .wtf name is
-                    ' accepted here. Any other extension shows a message and skips to db9 with
-                    ' returnValue still empty, so nothing is saved.
+                    ' WAVE and PULSER accept only a .wtf name. Any other extension shows a message
+                    ' and skips to db9 with returnValue still empty, so nothing is saved.
                     If Mid(Index, 1, 4) = "WAVE" Or Index = "PULSER" Then
                         If System.IO.Path.GetExtension(.FileName) = ".wtf" Then returnValue = .FileName Else MsgBox("Can be use WTF only", , "Caution") : GoTo db9
                     ElseIf Index = "SCRIPT" Then
@@ -277,7 +276,7 @@ db9:
             s = s & "CouplantZ2=," & Str(TextBox62.Text) & vbCr
             s = s & "Use Recever Z=,"
             If CheckBox31.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
-            s = s & "XtalZ2=," & Str(TextBox62.Text) & vbCr
+            s = s & "XtalZ2=," & Str(TextBox63.Text) & vbCr
             s = s & "Textbox4.enabled=,"
             If TextBox4.Enabled Then s = s & "True" Else s = s & "False"
             s = s & vbCr
@@ -318,7 +317,7 @@ db9:
             s = s & "ddB/12dB RC Filter  = ,"
             If CheckBox36.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
             s = s & "Asymm.Pulser  = ,"
-            If ToolStripMenuItem31.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
+            If ToolStripMenuItem32.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
             s = s & "Asymm.Pulser Level = ," & TextBox71.Text & vbCr
             s = s & "Integration Source Wave  = ,"
             If CheckBox37.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
@@ -354,6 +353,7 @@ db9:
             If CheckBox47.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
             s = s & "Amp Saturatiuon Neg. = ," & TextBox82.Text & vbCr
             s = s & "Amp Saturatiuon Pos. = ," & TextBox83.Text & vbCr
+            s = s & "Triangle = ,"
             If RadioButton33.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
             s = s & "Electrode Z2 = ," & TextBox77.Text & vbCr
             s = s & "Use Velocity Disp. in  X'tal. Saturation = ,"

@@ -924,11 +924,9 @@ Start:
                 CheckBox36.Checked = False   'Change Y-Axis from Δm to mV
             End If
             If sta(117) <> " " And sta(117) = "ON" Then
-                ' This runs after sta(114), so this record decides the final ToolStripMenuItem31
-                ' state.
-                ToolStripMenuItem31.Checked = True   'Current limitter On/Off
+                ToolStripMenuItem32.Checked = True   'Asymmetric On/Off
             Else
-                ToolStripMenuItem31.Checked = False   'Current limitter On/Off
+                ToolStripMenuItem32.Checked = False   'Asymmetric On/Off
             End If
 
 
@@ -1075,7 +1073,7 @@ Start:
                 CheckBox46.Checked = False
                 ToolStripMenuItem41.Checked = False
             End If
-            If sta(139) <> " " And sta(138) = "ON" Then
+            If sta(139) <> " " And sta(139) = "ON" Then
                 CheckBox47.Checked = True
                 ToolStripMenuItem43.Checked = True
             Else
@@ -1095,7 +1093,8 @@ Start:
                 TextBox83.Text = "0.80"
             End If
 
-            If sta(142) <> " " And sta(138) = "ON" Then
+            If sta(142) = "ON" Then RadioButton33.Checked = True   'Triangle
+            If sta(144) <> " " And sta(144) = "ON" Then
                 CheckBox41.Checked = True
                 ToolStripMenuItem38.Checked = True
             Else
@@ -1141,7 +1140,7 @@ Start:
                     zzzz1 = Mid(zzzz1, InStr(zzzz1, ",") + 1)
                 End If
                 sta(i) = zzzz1
-                Read = Mid(Read, InStr(Read, vbLf) + 1)
+                Read = Mid(Read, InStr(Read, vbCr) + 1)
                 i = i + 1
             Loop Until i > 3
 
@@ -1166,14 +1165,14 @@ Start:
             ' Each sample runs from after a comma to the next CR; the read then jumps to the next
             ' comma.
             Read = Mid(Read, InStr(Read, ",") + 1)
-            For i = DataOffset To CInt(NoOfDataOfOneWave) * NoOfDataOfLamda - 1
+            For i = DataOffset To Lamda - 1
                 zzzz1 = Strings.Left(Read, InStr(Read, vbCr) - 1)
                 XXX(i) = Val(zzzz1)
                 Read = Mid(Read, InStr(Read, ",") + 1)
             Next i
 
             ' Shifts the wave so it starts at 0: samples 0.3, 0.5, 0.4 become 0, 0.2, 0.1.
-            For i = 1 To CInt(NoOfDataOfOneWave) * NoOfDataOfLamda - 1
+            For i = 1 To Lamda - 1
                 XXX(i) = XXX(i) - XXX(0)
             Next i
             XXX(0) = 0
