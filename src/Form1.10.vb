@@ -466,7 +466,7 @@ Partial Public Class Form1
                 TextBox77.Text = sTextData
             End If
             If Trim(sItem) = "Qfactor" Then
-                TextBox56.Text = sTextData
+                TextBox56.Text = Format(1 / Val(sTextData), "0.0000")
             End If
 
             If Trim(sItem) = "VelDistT" Then

@@ -58,7 +58,7 @@ Partial Public Class Form1
         TimerOflistbox5 = TimerOflistbox5 - 1
         If TimerOflistbox5 = 0 Then
             ListBox5.Hide()
-            Timer1.Enabled = False
+            Timer2.Enabled = False
         End If
     End Sub
 

@@ -86,12 +86,13 @@ Public Class SaveLoadTests
     Public Sub ScriptKeysSetTheBoxesListBox5Names()
         Dim f = ShownForm1()
         Dim tf = f.TextBox32.Text
-        f.DoControlScript("Zoff:ON,Zofft:0.3,CableTI:0.2,CableTO:0.3,CableTL:7,CableRI:0.4,CableRO:0.5,CableRL:5,")
+        f.DoControlScript("Zoff:ON,Zofft:0.3,CableTI:0.2,CableTO:0.3,CableTL:7,CableRI:0.4,CableRO:0.5,CableRL:5,Qfactor:5,")
         Assert.True(f.CheckBox33.Checked)          ' Zoff
         Assert.Equal("0.3", f.TextBox24.Text)      ' Zoff time
         Assert.Equal(tf, f.TextBox32.Text)         ' tf untouched
         Assert.Equal({"7", "0.2", "0.3"}, {f.TextBox46.Text, f.TextBox47.Text, f.TextBox48.Text})
         Assert.Equal({"5", "0.4", "0.5"}, {f.TextBox51.Text, f.TextBox49.Text, f.TextBox50.Text})
+        Assert.Equal("0.2000", f.TextBox56.Text)  ' D = 1/Q
         f.Dispose()
     End Sub
 End Class
