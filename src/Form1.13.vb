@@ -658,7 +658,7 @@ Partial Public Class Form1
 
 
     Private Sub ToolStripMenuItem18_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
-
+        DataOpen("AMP")
     End Sub
 
     Private Sub ToolStripMenuItem25_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem25.Click

@@ -2,7 +2,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads a file by kind. RECEIVE, CnvREC2K and REC2K read received wave data. SCRIPT and STATUS
+    ''' Loads a file by kind. RECEIVE, CnvREC2K and REC2K read received wave data. AMP reads the
+    ''' amplifier input into XAI. SCRIPT and STATUS
     ''' restore settings. PULSER and PULSERA load a source wave. An empty sFileName shows a dialog
     ''' whose filter depends on Index.
     ''' </summary>
@@ -12,7 +13,7 @@ Partial Public Class Form1
         Dim m, p, h1, zzzz1 As String
         Dim sta(150), Titles, fWave, Read, Comment, Hankai As String
         Dim DataN, Lamda, NoOfDataOfLamda, DataOffset, NoOfCycle, Resolution As Integer
-        Dim Head1(150) As String
+        Dim Head1(150), Lines() As String
         Dim Tmp As Double
 
         Titles = ""
@@ -155,6 +156,20 @@ Partial Public Class Form1
             Me.bRcvDataAvalable = True
             Me.bRcvDataCalclated = False
             Me.bXmitDataCalclated = False
+
+        ElseIf Index = "AMP" Then
+            ' The file Save Amp.Input writes: CR-ended lines, the header, the column titles, one
+            ' " i ,  value" line per sample, and the closing "LastData," line without a CR.
+            Lines = Split(Read, vbCr)
+            If Lines(0) <> "Amp input of P to R" Then
+                MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
+                GoTo Exit_Renamed
+            End If
+            Call Array.Clear(XAI, 0, XAI.Length)
+            For i = 2 To UBound(Lines) - 1
+                XAI(i - 2) = Val(Mid(Lines(i), InStr(Lines(i), ",") + 1))
+            Next i
+            Call DispAmpInput()
 
         ElseIf Index = "CnvREC2K" Then 'Searching 2000 point data
 

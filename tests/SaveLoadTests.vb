@@ -95,4 +95,37 @@ Public Class SaveLoadTests
         Assert.Equal("0.2000", f.TextBox56.Text)  ' D = 1/Q
         f.Dispose()
     End Sub
+
+    ' Issue 11: Load Amp.Input reads back what Save Amp.Input wrote.
+    <Fact>
+    Public Sub SavedAmpInputLoadsBackIntoXAI()
+        Dim f = ShownForm1()
+        f.Button2.PerformClick()
+        Dim xai = Wave(f, "XAI")
+        Dim path = IO.Path.GetFullPath("amp.csv")
+        CallFileRoutine(f, "DataSave", "AMP", path)
+        Array.Clear(Field(Of Double())(f, "XAI"), 0, xai.Length)
+        CallFileRoutine(f, "DataOpen", "AMP", path)
+        Dim loaded = Wave(f, "XAI")
+        Assert.True(xai.Any(Function(v) v <> 0))
+        Assert.InRange(Enumerable.Range(0, xai.Length).Max(Function(i) Math.Abs(loaded(i) - xai(i))), 0.0, 0.000000001)
+        Assert.True(Drawn(f.PictureBox10))
+        f.Dispose()
+    End Sub
+
+    ' Issue 11: a file of another type is refused and XAI stays as it was.
+    <Fact>
+    Public Sub LoadAmpInputRefusesAnotherFileType()
+        Dim f = ShownForm1()
+        f.Button2.PerformClick()
+        Dim path = IO.Path.GetFullPath("status.sta")
+        CallFileRoutine(f, "DataSave", "STATUS", path)
+        Field(Of Double())(f, "XAI")(0) = 123      ' no calculation gives this
+        Dim xai = Wave(f, "XAI")
+        Dim t = Answering("")
+        CallFileRoutine(f, "DataOpen", "AMP", path)
+        t.Dispose()
+        Assert.Equal(xai, Wave(f, "XAI"))
+        f.Dispose()
+    End Sub
 End Class
