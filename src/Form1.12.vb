@@ -50,6 +50,8 @@ Partial Public Class Form1
         Call DispXtalInput("")
         Call DispXtalInternal("")
         Call DispAmpInput()
+        ' Set before the spectra, which skip the receive stages until it is.
+        bRcvDataCalclated = True
 
         If CheckBox4.Checked = True Then
             If CheckBox21.Checked = True Then  'Distribution
@@ -77,7 +79,6 @@ Partial Public Class Form1
             End If
         End If
 
-        bRcvDataCalclated = True
         Cursor = Cursors.Default
     End Sub
 

@@ -139,7 +139,11 @@ Partial Public Class Form1
         For i = 0 To 11
             DrawDataCLEAR(pics(i), cls(i))
         Next
-        If bXmitDataCalclated Then Call DispTransmit()
+        If bXmitDataCalclated Then
+            Call DispTransmit()
+        ElseIf bRcvDataAvalable Then    '受信のみ: 読み込んだ XCO (CalcAndDisp と同じ)
+            Call DrawWave(PictureBox6, XCO, Pic6BackColor, Old_Max_CO, Old_Min_CO, TextBox23, "Out.Couplant")
+        End If
         If bRcvDataCalclated Then
             Call DispDelayInput()
             Call DispXtalInput("")

@@ -72,7 +72,7 @@ Partial Public Class Form1
     End Sub
 
     'X'tal の電荷 XXI → XII: 厚さを通る間の圧力の積分 (基本周期単位)。背面 (rb) と前面 (rf) の間を TextBox26 回往復
-    '1st バッキングエコー (CheckBox42): 背面から出て厚さ TextBox78 を往復、自由端で反転、音速分布 TextBox76 (CheckBox43 でポアソン) で広がって戻る
+    '1st バッキングエコー (CheckBox42): 背面から出て厚さ TextBox78 を往復、自由端で反転、音速分布 TextBox76 (CheckBox43 でポアソン) で広がって戻る。X'tal に戻る波を BTX に
     Sub CalcXtalInternal()
         Dim N As Double = NoOfDataOfOneWave
         Dim L, dx, m, i, D As Integer
@@ -87,15 +87,17 @@ Partial Public Class Form1
         rf = (Zf - Zx) / (Zf + Zx)
         ReDim S(UBound(XXI))
         ReDim E(UBound(XXI))
+        ReDim BTX(UBound(XXI))
         S(0) = XXI(0)
         For i = 1 To L - 1
             S(i) = S(i - 1) + XXI(i)
         Next i
         If CheckBox42.Checked And Not CheckBox19.Checked Then
             D = CInt(2 * Val(TextBox78.Text) * N)
-            Call AddDelayedWave(XXI, E, -(1 + rb) * (1 - rb), dx + D, Val(TextBox76.Text) * D, CheckBox43.Checked, L)
+            Call AddDelayedWave(XXI, BTX, -(1 + rb) * (1 - rb), dx + D, Val(TextBox76.Text) * D, CheckBox43.Checked, L)
+            E(0) = BTX(0)
             For i = 1 To L - 1
-                E(i) = E(i - 1) + E(i)
+                E(i) = E(i - 1) + BTX(i)
             Next i
         End If
         'XII(i) = Σm wm (S(i-m dx) - S(i-(m+1)dx)) / N、w0=1 で背面・前面の反射を交互に掛ける
@@ -207,15 +209,16 @@ Partial Public Class Form1
 
     '受信側のグラフ PictureBox7-10 (再計算しない)。ラベルが "" なら段の名前。ラベル付き (逆計算) は消さずに重ねる
     Sub DispDelayInput()
-        Call DrawWave(PictureBox7, XDI, Pic7BackColor, Old_Max_DI, Old_Min_DI, TextBox34, "Input to Delay")
+        Call DrawWave(PictureBox7, XDI, Pic7BackColor, Old_Max_DI, Old_Min_DI, TextBox33, "Input to Delay")
     End Sub
 
     Sub DispXtalInput(ByVal label As String)
-        Call DrawWave(PictureBox8, XXI, IIf(label = "", Pic8BackColor, Color.Empty), Old_Max_XI, Old_Min_XI, TextBox35, IIf(label = "", "Input to X'tal", label))
+        Call DrawWave(PictureBox8, XXI, IIf(label = "", Pic8BackColor, Color.Empty), Old_Max_XI, Old_Min_XI, TextBox34, IIf(label = "", "Input to X'tal", label))
     End Sub
 
     Sub DispXtalInternal(ByVal label As String)
         Call DrawWave(PictureBox9, XII, IIf(label = "", Pic9BackColor, Color.Empty), Old_Max_II, Old_Min_II, TextBox35, IIf(label = "", "Charge", label))
+        If CheckBox42.Checked Then Call DrawEcho(PictureBox9, BTX, OLD_Max_BT, OLD_Min_BT, TextBox35)
     End Sub
 
     'CheckBox16 "X": 表示だけ反転 (XAI は変えない)
@@ -247,6 +250,7 @@ Partial Public Class Form1
         Dim L As Integer = CInt(NoOfDataOfOneWave * Val(TextBox15.Text))
         Dim sXXI() As Double = XXI
         Dim sXII() As Double = XII
+        Dim sBTX() As Double = BTX
         Dim h() As Double
         ReDim XXI(UBound(sXXI)), XII(UBound(sXII))
         XXI(0) = 1
@@ -254,6 +258,7 @@ Partial Public Class Form1
         h = XII
         XXI = sXXI
         XII = sXII
+        BTX = sBTX
         Call RevConvolve(XII, XXI, h, L)
     End Sub
 

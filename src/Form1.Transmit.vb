@@ -275,20 +275,22 @@ Partial Public Class Form1
     '送信側グラフ PictureBox1-6 を計算済みの配列から描く (再計算しない)
     Private Sub DispTransmit()
         Dim mx, mn As Double
-        Dim cl As Color
         Call DrawWave(PictureBox1, XX, Pic1BackColor, Old_Max_XX, Old_Min_XX, Nothing, "Source")
         mx = Old_Max_XX : mn = Old_Min_XX      'XCR は送信源の目盛り (Auto Gain では自分の範囲)
         Call DrawWave(PictureBox2, XCR, Pic2BackColor, mx, mn, Nothing, "Ro*Co Intg.")
         Call DrawWave(PictureBox3, XIP, Pic3BackColor, Old_Max_IP, Old_Min_IP, TextBox40, "Pressure inside")
-        If CheckBox32.Checked Then             'バッキングエコーを重ねてオレンジで
-            cl = cForeColor
-            cForeColor = Color.Orange
-            Call DrawWave(PictureBox3, XTB, Color.Empty, OLD_Max_TB, OLD_Min_TB, TextBox40, "Backing Echo")
-            cForeColor = cl
-        End If
+        If CheckBox32.Checked Then Call DrawEcho(PictureBox3, XTB, OLD_Max_TB, OLD_Min_TB, TextBox40)
         Call DrawWave(PictureBox4, XOP, Pic4BackColor, Old_Max_OP, Old_Min_OP, TextBox21, "Out.X'tal")
         Call DrawWave(PictureBox5, XDO, Pic5BackColor, Old_Max_DO, Old_Min_DO, TextBox22, "Out.Delay")
         Call DrawWave(PictureBox6, XCO, Pic6BackColor, Old_Max_CO, Old_Min_CO, TextBox23, "Out.Couplant")
+    End Sub
+
+    'バッキングエコーを自分の範囲でオレンジで重ねる (送信 XTB は PictureBox3、受信 BTX は PictureBox9)
+    Private Sub DrawEcho(ByVal pic As PictureBox, ByRef x() As Double, ByRef OldMax As Double, ByRef OldMin As Double, ByVal gainBox As TextBox)
+        Dim cl As Color = cForeColor
+        cForeColor = Color.Orange
+        Call DrawWave(pic, x, Color.Empty, OldMax, OldMin, gainBox, "Backing Echo")
+        cForeColor = cl
     End Sub
 
     '波形 1 本を描く: Add (CheckBox14) でなければ消す (cBack が Empty なら重ね描き)。
@@ -330,19 +332,25 @@ Partial Public Class Form1
     End Sub
 
     'Auto Gain OFF の "Absolute": 各グラフが送信源と同じ絶対目盛りになるゲイン (段の範囲 / 送信源の範囲) を書く
+    'まだ何も計算していなければ、先に Auto Gain で一度計算して各グラフの範囲を取る
     Private Sub ResetGroughGain()
-        Dim r As Double = Old_Max_XX - Old_Min_XX
-        Dim mx, mn As Double
-        Call AllocateArrays()
-        Call Functions1.calcMaxMin(XCI, CInt(NoOfDataOfOneWave * Val(TextBox15.Text)), mx, mn)
+        Dim r As Double
+        If Not (bXmitDataCalclated Or bRcvDataCalclated) Then
+            bStartUpFlg = True
+            CheckBox2.Checked = True
+            bStartUpFlg = False
+            Call CalcAndDisp()
+        End If
+        r = Old_Max_XX - Old_Min_XX
         bStartUpFlg = True
+        CheckBox2.Checked = False
         TextBox40.Text = Format((Old_Max_IP - Old_Min_IP) / r, "0.0e0")
         TextBox21.Text = Format((Old_Max_OP - Old_Min_OP) / r, "0.0e0")
         TextBox22.Text = Format((Old_Max_DO - Old_Min_DO) / r, "0.0e0")
         TextBox23.Text = Format((Old_Max_CO - Old_Min_CO) / r, "0.0e0")
-        TextBox33.Text = Format((mx - mn) / r, "0.0e0")
-        TextBox34.Text = Format((Old_Max_DI - Old_Min_DI) / r, "0.0e0")
-        TextBox35.Text = Format((Old_Max_XI - Old_Min_XI) / r, "0.0e0")
+        TextBox33.Text = Format((Old_Max_DI - Old_Min_DI) / r, "0.0e0")
+        TextBox34.Text = Format((Old_Max_XI - Old_Min_XI) / r, "0.0e0")
+        TextBox35.Text = Format((Old_Max_II - Old_Min_II) / r, "0.0e0")
         TextBox36.Text = Format((Old_Max_AI - Old_Min_AI) / r, "0.0e0")
         bStartUpFlg = False
     End Sub

@@ -97,4 +97,28 @@ Public Class GraphsTests
         Assert.Equal(sp, Field(Of Double())(f, "FFT1sp"))
         f.Close()
     End Sub
+
+    ' Issue 12: a redraw keeps the received wave in Out.Couplant.
+    <Fact>
+    Public Sub DisplayRedrawsAReceivedWaveInOutCouplant()
+        Dim f = ShownForm1()
+        ReceivedSine(f)
+        f.ReceveOnlyToolStripMenuItem.Checked = True
+        f.Button2.PerformClick()
+        f.Button8.PerformClick()           ' Display
+        Assert.True(Drawn(f.PictureBox6))
+        f.Close()
+    End Sub
+
+    ' Issue 12: the first Calc.and Dsp. already gives the spectrum of a receive stage.
+    <Fact>
+    Public Sub OneCalcAndDispGivesTheAmpInputSpectrum()
+        Dim f = ShownForm1()
+        f.CheckBox4.Checked = True
+        f.ListBox2.SelectedIndex = 9       ' Amp.In/Out
+        f.Button2.PerformClick()
+        Assert.True(Field(Of Double())(f, "FFT2sp").Max() > 0)
+        Assert.True(Drawn(f.PictureBox12))
+        f.Close()
+    End Sub
 End Class

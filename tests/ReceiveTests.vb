@@ -94,17 +94,54 @@ Public Class ReceiveTests
     <Fact>
     Public Sub ALoadedReceivedWaveRunsTheChainWithoutATransmitRun()
         Dim f = ShownForm1()
-        Dim xco(32768) As Double
-        For i = 300 To 400
-            xco(i) = Math.Sin(2 * Math.PI * (i - 300) / 100)
-        Next
-        SetField(f, "XCO", xco)
+        Dim xco = ReceivedSine(f)
         SetField(f, "Old_Max_XX", 1.0)
-        SetField(f, "bRcvDataAvalable", True)
         f.Button17.PerformClick()
         Dim t = 2 * 1.5 / (46.0 + 1.5)              ' object (TextBox11) into the receive couplant (TextBox8)
         Assert.Equal(xco.Take(1600).Select(Function(v) t * v), Wave(f, "XCI"))
         Assert.True(Wave(f, "XAI").Max() > 0)
+        Assert.True(Drawn(f.PictureBox10))
+        f.Close()
+    End Sub
+
+    ' The image of a box, to see whether a redraw changed it.
+    Private Shared Function Png(ByVal pic As PictureBox) As Byte()
+        Using ms As New IO.MemoryStream()
+            pic.Image.Save(ms, Imaging.ImageFormat.Png)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    ' Issue 12: Absolute writes each receive box from its own graph's range, and each box scales only its graph.
+    <Fact>
+    Public Sub EachReceiveGraphTakesItsOwnGainBox()
+        Dim f = ShownForm1()
+        f.Button2.PerformClick()
+        f.DoControlScript("AutoGainN:OFF,")        ' Auto Gain off, Absolute
+        Dim r = Field(Of Double)(f, "Old_Max_XX") - Field(Of Double)(f, "Old_Min_XX")
+        Dim boxes = {f.TextBox33, f.TextBox34, f.TextBox35, f.TextBox36}
+        Dim pics = {f.PictureBox7, f.PictureBox8, f.PictureBox9, f.PictureBox10}
+        Dim stages = {"DI", "XI", "II", "AI"}
+        For i = 0 To 3
+            Assert.Equal(Format((Field(Of Double)(f, "Old_Max_" & stages(i)) - Field(Of Double)(f, "Old_Min_" & stages(i))) / r, "0.0e0"), boxes(i).Text)
+            Dim before = pics.Select(Function(p) Png(p)).ToArray()
+            boxes(i).Text = Str(10 * Val(boxes(i).Text))
+            For j = 0 To 3
+                Assert.Equal(i <> j, before(j).SequenceEqual(Png(pics(j))))
+            Next
+        Next
+        f.Close()
+    End Sub
+
+    ' Issue 12: Absolute in a fresh window calculates first instead of dividing by an empty range.
+    <Fact>
+    Public Sub AbsoluteBeforeAnyCalculationGivesNoNaN()
+        Dim f = ShownForm1()
+        f.DoControlScript("AutoGainN:OFF,")
+        For Each b In {f.TextBox40, f.TextBox21, f.TextBox22, f.TextBox23, f.TextBox33, f.TextBox34, f.TextBox35, f.TextBox36}
+            Assert.InRange(Val(b.Text), 0.0000000000001, 10000000000000.0)
+        Next
+        Assert.False(f.CheckBox2.Checked)
         Assert.True(Drawn(f.PictureBox10))
         f.Close()
     End Sub

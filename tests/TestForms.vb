@@ -42,6 +42,17 @@ Module TestForms
         GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(String), GetType(String)}, Nothing).Invoke(f, {index, path})
     End Sub
 
+    ' A received wave as a load leaves it: one sine cycle in XCO, marked available.
+    Function ReceivedSine(ByVal f As Form1) As Double()
+        Dim xco(32768) As Double
+        For i = 300 To 400
+            xco(i) = Math.Sin(2 * Math.PI * (i - 300) / 100)
+        Next
+        SetField(f, "XCO", xco)
+        SetField(f, "bRcvDataAvalable", True)
+        Return xco
+    End Function
+
     Sub SetField(ByVal f As Form1, ByVal name As String, ByVal value As Object)
         GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, value)
     End Sub
