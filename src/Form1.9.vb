@@ -2,10 +2,9 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads a file by kind. RECEIVE, CnvREC2K and REC2K read received wave data. AMP reads the
-    ''' amplifier input into XAI. SCRIPT and STATUS
+    ''' Loads a file by kind. RECEIVE, CnvREC2K and REC2K read received wave data. SCRIPT and STATUS
     ''' restore settings. PULSER and PULSERA load a source wave. An empty sFileName shows a dialog
-    ''' whose filter depends on Index.
+    ''' whose filter depends on Index. AMP reads the amplifier input into XAI.
     ''' </summary>
     Private Sub DataOpen(ByVal Index As String, ByVal sFileName As String)
 

@@ -343,7 +343,7 @@ Partial Public Class Form1
         End If
         r = Old_Max_XX - Old_Min_XX
         bStartUpFlg = True
-        CheckBox2.Checked = False
+        CheckBox2.Checked = False              '上で ON にした時も OFF に戻す
         TextBox40.Text = Format((Old_Max_IP - Old_Min_IP) / r, "0.0e0")
         TextBox21.Text = Format((Old_Max_OP - Old_Min_OP) / r, "0.0e0")
         TextBox22.Text = Format((Old_Max_DO - Old_Min_DO) / r, "0.0e0")
