@@ -29,6 +29,11 @@ Module Functions1
             HypergeometricDistribution = -1.0
             Exit Function
         End If
+        ' More successes than marked items or than draws cannot happen: probability 0.
+        If j > K Or j > m Then
+            HypergeometricDistribution = 0.0
+            Exit Function
+        End If
         ' For example, N=10, K=4, m=3, j=1 gives 4·15/120 = 0.5.
         HypergeometricDistribution = Combination(K, j) * Combination(N - K, m - j) / Combination(N, m)
     End Function
@@ -38,6 +43,8 @@ Module Functions1
             LogNormalDistribution = -1.0
             Exit Function
         End If
+        ' The density tends to 0 at x = 0, where Log(0) would give NaN.
+        If x = 0.0# Then Return 0.0#
         LogNormalDistribution = 1 / (Sqrt(2 * PI) * s * x) * Exp(-1 * ((Log(x) - u) ^ 2) / (2.0 * s * s))
     End Function
 
@@ -60,7 +67,7 @@ Module Functions1
     End Function
 
     Public Function PoisonDistribution(ByVal R As Double, ByVal x As Double) As Double
-        If R < 1.0# Or x < 0.0# Then
+        If R < 0.0# Or x < 0.0# Then
             PoisonDistribution = -1.0
             Exit Function
         End If
@@ -173,7 +180,7 @@ Module Functions1
     End Function
 
     Public Function GaussDistribution(ByVal x As Double, ByVal m As Double, ByVal t2 As Double) As Double
-        Dim f As Double = 1 / (Sqrt(2 * PI) * t2) * Exp(-((x - m) ^ 2) / 2 / t2)
+        Dim f As Double = 1 / Sqrt(2 * PI * t2) * Exp(-((x - m) ^ 2) / 2 / t2)
         GaussDistribution = f
     End Function
     '**********************************************************************************************************
@@ -497,8 +504,7 @@ Module Functions1
                     End If
                 Next n
             Case "EXP"
-                ' EXP writes up to index nTotal+2·tc−1.
-                For n = 0 To nTotal + tc - 1
+                For n = 0 To nTotal2 - 1
                     x(n + tc) = x(n + tc) + Exp(-A * n / M)
                 Next n
             Case "EXPSIN"
@@ -553,13 +559,13 @@ Module Functions1
         ' An unknown s leaves every weight 0, so y comes out all zeros.
         If s = "RECT" Then
             For i = -DW To DW
-                ' The weights sum to (2·DW+1)·0.5/DW, which is 1.25 for DW=2.
-                w(DW + i) = 0.5 / DW
+                ' 2·DW+1 equal weights that sum to 1.
+                w(DW + i) = 1.0 / (2 * DW + 1)
             Next i
         ElseIf s = "SAVGO" Then
-            ' For DW=2, g ≈ 17.333, giving weights of about 0.981 at the centre, 0.692 at ±1 and
-            ' −0.173 at ±2.
-            g = 4 * CDbl(DW) ^ 2 - 1.0 + (2.0 * DW + 3.0) / 3.0
+            ' For DW=2, g = 35, giving the weights 17/35 at the centre, 12/35 at ±1 and −3/35 at
+            ' ±2, which sum to 1.
+            g = (4 * CDbl(DW) ^ 2 - 1.0) * (2.0 * DW + 3.0) / 3.0
             For i = -DW To DW
                 w(DW + i) = (3.0 * DW * (DW + 1.0) - 1 - 5 * CDbl(i) ^ 2) / g
             Next i

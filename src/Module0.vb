@@ -32,7 +32,7 @@ Module Module0
         Dim i As Long
         y(0) = x(0)
         For i = 1 To iDataNo - 1
-            y(i) = x(i) - RCfactor * y(i - 1) - (1 - RCfactor) * x(i)
+            y(i) = RCfactor * (y(i - 1) + x(i) - x(i - 1))
         Next i
 
     End Sub
@@ -56,7 +56,7 @@ Module Module0
                     sum = sum + Data(m) * h(j)
                 End If
             Next j
-            Data(i) = sum / RCfactor / FFtFact
+            Data(i) = sum / FFtFact
         Next i
 
     End Sub
@@ -74,7 +74,7 @@ Module Module0
         If Avefactor > 0 Then
             For i = iWaveLength - Avefactor To Avefactor Step -1
                 average = 0
-                For j = 0 To Avefactor
+                For j = 0 To Avefactor - 1
                     average = average + Data(i - j)
                 Next j
                 Data(i) = average / Avefactor
@@ -97,7 +97,7 @@ Module Module0
         Delay1 = DateAndTime.Timer
         Delay2 = Delay1 + DelayTime
         Day = 86400
-        If Delay1 > Day Then
+        If Delay2 > Day Then
             Delay2 = Delay2 - Day
             While DateAndTime.Timer > Delay1
                 System.Windows.Forms.Application.DoEvents()
@@ -792,31 +792,31 @@ FindEND:
 
     'アークセカント X=Sec(Y)が解。
     Function Arcsec(ByVal X As Double) As Double
-        Return (Math.Atan(X / Math.Sqrt(X * X - 1)) + Math.Sign(X - 1) * (2 * Math.Atan(1)))
+        Return (Math.Atan(-Math.Sign(X) / Math.Sqrt(X * X - 1)) + 2 * Math.Atan(1))
     End Function
 
 
     Function sArcsec(ByVal X As Single) As Single
-        Return (CSng(Math.Atan(X / Math.Sqrt(X * X - 1)) + Math.Sign(X - 1) * (2 * Math.Atan(1))))
+        Return (CSng(Math.Atan(-Math.Sign(X) / Math.Sqrt(X * X - 1)) + 2 * Math.Atan(1)))
     End Function
 
 
     'アーカコセカント X=Cosec(Y)が解。
 
     Function Arccosec(ByVal X As Double) As Double
-        Return (Math.Atan(X / Math.Sqrt(X * X - 1)) + (Math.Sign(X) - 1) * (2 * Math.Atan(1)))
+        Return (Math.Atan(Math.Sign(X) / Math.Sqrt(X * X - 1)))
     End Function
 
     Function sArccosec(ByVal X As Single) As Single
-        Return (CSng(Math.Atan(X / Math.Sqrt(X * X - 1)) + (Math.Sign(X) - 1) * (2 * Math.Atan(1))))
+        Return (CSng(Math.Atan(Math.Sign(X) / Math.Sqrt(X * X - 1))))
     End Function
 
     'アーコタンジェント X=Cotan(Y)が解。
     Function Arccotan(ByVal X As Double) As Double
-        Return (Math.Atan(X) + 2 * Math.Atan(1))
+        Return (2 * Math.Atan(1) - Math.Atan(X))
     End Function
     Function sArccotan(ByVal X As Single) As Single
-        Return (CSng(Math.Atan(X) + 2 * Math.Atan(1)))
+        Return (CSng(2 * Math.Atan(1) - Math.Atan(X)))
     End Function
 
     'X=N^y

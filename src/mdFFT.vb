@@ -321,7 +321,7 @@ Module mdFFT
 
         alpha = 2 * Math.PI / N
         For i = 0 To N - 1
-            win = 0.355875 - 0.48829 * Math.Cos(alpha * (i - 1)) + 0.14128 * Math.Cos(2 * alpha * (i - 1)) - 0.01688 * Math.Cos(3 * alpha * (i - 1))
+            win = 0.35875 - 0.48829 * Math.Cos(alpha * (i - 1)) + 0.14128 * Math.Cos(2 * alpha * (i - 1)) - 0.01168 * Math.Cos(3 * alpha * (i - 1))
             y(i) = win * y(i)
             x(i) = win * x(i)
         Next
@@ -366,8 +366,8 @@ Module mdFFT
 
         For i = 0 To N - 1
 
-            x(i) = x(i) * (0.54 - 0.46 * Math.Cos(alpha * (i - 1)))
-            y(i) = y(i) * (0.54 - 0.46 * Math.Cos(alpha * (i - 1)))
+            x(i) = x(i) * (0.5 - 0.5 * Math.Cos(alpha * (i - 1)))
+            y(i) = y(i) * (0.5 - 0.5 * Math.Cos(alpha * (i - 1)))
 
         Next
 
