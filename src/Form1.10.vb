@@ -39,9 +39,11 @@ Partial Public Class Form1
 
             '/*** 項目データを取り出す ***/
             If StrConv(Trim(sItem), VbStrConv.Uppercase) = "END" Or StrConv(Trim(sItem), VbStrConv.Uppercase) = "END:" Then Exit Do
+            ' Text left with a comma but no colon, such as "A:1,B," or "A:1,,", holds no more
+            ' pairs and ends the script.
+            If InStr(sContScript, ":") = 0 Then Exit Do
             ' The item ends at the first colon anywhere in the remaining text, even beyond the
-            ' next comma. If no colon remains, InStr gives 0 and Mid gets a length of -1, which
-            ' raises an ArgumentException.
+            ' next comma.
             sItem = Mid(sContScript, 1, InStr(sContScript, ":") - 1)
             sContScript = Mid(sContScript, InStr(sContScript, ":") + 1)
 
@@ -614,8 +616,8 @@ Partial Public Class Form1
             End If
 
         Loop
-        ' Cleared only on a normal exit, that is, when the commas run out or an END item has been
-        ' passed.
+        ' Cleared only on a normal exit, that is, when the commas or colons run out or an END item
+        ' has been passed.
         bStartUpFlg = False
 
     End Sub ''関数 DoControlScript

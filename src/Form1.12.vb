@@ -406,8 +406,9 @@ Partial Public Class Form1
         wwRef = TextBox46.Text & " : " & TextBox47.Text & " : " & TextBox48.Text
 
         ss = InputBox("Please input X'mit.Cable Data as" & Chr(10) & " delay: rs : rt" & Chr(10) & "rs= refrection at Source" & Chr(10) & "rt=refrection at Transducer" & Chr(10) & "50ohm1m==4.7nS", "X'mit Cable", wwRef)
-        ' A cancelled or emptied box leaves the cable data and the menu state unchanged.
-        If Len(ss) = 0 Then Exit Sub
+        ' A cancelled or emptied box, or one without two colons, leaves the cable data and the
+        ' menu state unchanged.
+        If Len(ss) = 0 Or UBound(Split(ss, ":")) < 2 Then Exit Sub
         ' The entry is read as "delay : rs : rt". wwMax takes the delay, wwMin takes rs, and what
         ' is left in ss is rt.
         wwMax = Mid(ss, 1, InStr(ss, ":") - 1) : ss = Mid(ss, InStr(ss, ":") + 1)

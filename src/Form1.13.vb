@@ -24,7 +24,8 @@ Partial Public Class Form1
                            "ra= refrection at Amprefire" + vbLf + _
                            "rt=refrection at Transducer" + vbLf + _
                           "50ohm1m==4.7nS", "Rcv. Cable", value)
-        If Len(retVal) = 0 Then
+        ' A cancelled or emptied box, or one without two colons, changes nothing.
+        If Len(retVal) = 0 Or UBound(Split(retVal, ":")) < 2 Then
 
 
         Else
@@ -505,7 +506,8 @@ Partial Public Class Form1
                             "value= 0.00...9.99" + vbLf + _
                            "50ohm1m==95pF" + vbLf + _
                           "0.159 = Base Frequency", "Amp Filter", value)
-        If Len(retVal) = 0 Then
+        ' A cancelled or emptied box, or one without a colon, changes nothing.
+        If Len(retVal) = 0 Or InStr(retVal, ":") = 0 Then
 
 
         Else

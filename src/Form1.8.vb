@@ -60,9 +60,10 @@ Partial Public Class Form1
                     Else
                         If System.IO.Path.GetExtension(.FileName) = ".csv" Or System.IO.Path.GetExtension(.FileName) = ".sta" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then returnValue = .FileName Else MsgBox("Can be use TXT,CSV DAT only", , "Caution") : GoTo db9
                     End If
+                Else
+                    ' A cancelled dialog saves nothing, whatever name it still holds.
+                    GoTo db9
                 End If
-                ' This also runs when the dialog is not confirmed. The check at db9 is what stops
-                ' the save when no usable name came back.
                 returnValue = .FileName
             End With
 db9:
@@ -276,7 +277,7 @@ db9:
             s = s & "CouplantZ2=," & Str(TextBox62.Text) & vbCr
             s = s & "Use Recever Z=,"
             If CheckBox31.Checked Then s = s & "ON" & vbCr Else s = s & "OFF" & vbCr
-            s = s & "XtalZ2=," & Str(TextBox63.Text) & vbCr
+            s = s & "DamperZ2=," & Str(TextBox63.Text) & vbCr
             s = s & "Textbox4.enabled=,"
             If TextBox4.Enabled Then s = s & "True" Else s = s & "False"
             s = s & vbCr

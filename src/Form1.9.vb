@@ -112,13 +112,14 @@ Partial Public Class Form1
             ' the load here.
             If Not IsNumeric(Mid(Read, 1, InStr(Read, vbCrLf) - 1)) Then
                 MsgBox("This file is not Wave Data!!", MsgBoxStyle.Critical, "File not meet!")
-                Exit Sub
+                GoTo Exit_Renamed
             End If
             DataN = Val(Mid(Read, 1, InStr(Read, vbCrLf) - 1))
 
-            ' The default is the current samples per wavelength. Cancel or an empty entry gives 0,
-            ' which passes the size check and makes every XCO entry read XXX(0).
+            ' The default is the current samples per wavelength. Cancel or an empty entry ends
+            ' the load.
             Hankai = InputBox("Input data number for one Lamda", "Lamda#", Str(NoOfDataOfOneWave))
+            If Hankai = "" Then GoTo Exit_Renamed
             ' The file must hold at least Hankai samples per wavelength times the wave count in
             ' TextBox15. For example, 128 per wavelength and 4 waves need 512.
             If DataN < Val(Hankai) * Val(TextBox15.Text) Then
@@ -1191,10 +1192,10 @@ Start:
             Next i
             XXX(0) = 0
             ' Resamples to NoOfDataOfOneWave points per wave. With 128 file points per wave and 64
-            ' per wave on screen, XEXT(10) = XXX(20). Positions from Lamda on repeat XXX(Lamda -
-            ' 1).
+            ' per wave on screen, XEXT(10) = XXX(20). Positions that would read past the Lamda
+            ' samples read repeat XXX(Lamda - 1).
             For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
-                If i >= Lamda Then
+                If i * NoOfDataOfLamda / CInt(NoOfDataOfOneWave) > Lamda - 1 Then
                     XEXT(i) = XXX(Lamda - 1)
                 Else
                     XEXT(i) = XXX(i * NoOfDataOfLamda / CInt(NoOfDataOfOneWave))
@@ -1257,11 +1258,11 @@ Start:
             For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox25.Text) - 1
                 XEXT(i) = XXX(0)
             Next i
-            ' With the defaults and TextBox25 = 2, s = 128 × (4 + 2) - 1 = 767. Output positions
-            ' from s on repeat XXX(s - 1).
-            s = Resolution * (NoOfCycle + Val(TextBox25.Text)) - 1
+            ' With the defaults, s = 128 × 4 = 512 samples were read. Output positions that would
+            ' read past them repeat XXX(s - 1).
+            s = Resolution * NoOfCycle
             For i = CInt(NoOfDataOfOneWave) * Val(TextBox25.Text) To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
-                If i >= s Then
+                If (i - CInt(NoOfDataOfOneWave) * Val(TextBox25.Text)) * Resolution / CInt(NoOfDataOfOneWave) > s - 1 Then
                     XEXT(i) = XXX(s - 1)
                 Else
                     ' Counts from the end of the held stretch. With resolution 128 and 64 points

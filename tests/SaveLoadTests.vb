@@ -27,7 +27,7 @@ Public Class SaveLoadTests
     Public Sub SaveStatusOnClosingLoadsBackOnTheNextStart()
         Dim f = ShownForm1()
         f.TextBox15.Text = "12"                    ' record 4, the first control
-        f.TextBox63.Text = "9.5"                   ' record 99, the second "XtalZ2"
+        f.TextBox63.Text = "9.5"                   ' record 99, DamperZ2
         f.ToolStripMenuItem32.Checked = True       ' record 117, Asymm.Pulser
         f.CheckBox47.Checked = True                ' record 139, Use Amp. Saturation (CheckBox46 stays off)
         f.RadioButton33.Checked = True             ' record 142, Triangle
@@ -68,6 +68,70 @@ Public Class SaveLoadTests
         Assert.True(xx.Any(Function(v) v <> 0))
         Assert.InRange(Enumerable.Range(0, n).Max(Function(i) Math.Abs(xext(i) - (xx(i) - xx(0)))), 0.0, 0.000000001)
         g.Dispose()
+
+        Dim h = ShownForm1()                       ' 50 points a wave saved, 100 on screen
+        SetField(h, "NoOfDataOfOneWave", 50.0)
+        h.RadioButton33.Checked = True             ' Triangle: the whole width varies
+        xx = Wave(h, "XX")
+        CallFileRoutine(h, "DataSave", "PULSER", path)
+        h.Dispose()
+        g = ShownForm1()
+        CallFileRoutine(g, "DataOpen", "PULSER", path)
+        xext = Field(Of Double())(g, "XEXT")
+        Assert.InRange(Enumerable.Range(0, xx.Length).Max(Function(i) Math.Abs(xext(2 * i) - (xx(i) - xx(0)))), 0.0, 0.000000001)
+        g.Dispose()
+    End Sub
+
+    ' Load Wave (x-axis) reads waves × resolution samples after the hold and repeats the last one.
+    <Fact>
+    Public Sub PulserAFilePadsWithItsLastSample()
+        Dim path = IO.Path.GetFullPath("pulsera.csv")
+        IO.File.WriteAllText(path, "x-axis,ch1" & vbLf & "s.0,v" & vbLf & String.Join("", Enumerable.Range(1, 400).Select(Function(k) k & "," & k & vbLf)))
+        Dim f = ShownForm1()
+        Dim t = Answering("0,100,4")               ' start, resolution, waves
+        CallFileRoutine(f, "DataOpen", "PULSERA", path)
+        t.Dispose()
+        Dim hold = CInt(100 * Val(f.TextBox25.Text))
+        Dim xext = Field(Of Double())(f, "XEXT")
+        Assert.Equal(1.0, xext(0))
+        Assert.Equal(400.0, xext(hold + 399))
+        Assert.Equal(400.0, xext(hold + 500))
+        f.Dispose()
+    End Sub
+
+    ' Cancel in the save dialog saves nothing, though the dialog still holds the last name.
+    <Fact>
+    Public Sub CancelledSaveDialogLeavesTheLastFileAsItWas()
+        Dim f = ShownForm1()
+        Dim path = IO.Path.GetFullPath("last.sta")
+        IO.File.WriteAllText(path, "saved before")
+        f.SaveFileDialog1.FileName = path
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is Form1).ToArray()
+                                   d.DialogResult = DialogResult.Cancel
+                               Next
+                           End Sub
+        t.Start()
+        f.ToolStripMenuItem1.PerformClick()       ' File ► Save Status
+        t.Dispose()
+        Assert.Equal("saved before", IO.File.ReadAllText(path))
+        f.Dispose()
+    End Sub
+
+    ' A reply without the colons the cable and filter dialogs ask for changes nothing.
+    <Fact>
+    Public Sub CableAndFilterDialogsIgnoreAReplyWithoutColons()
+        Dim f = ShownForm1()
+        Dim before = {f.TextBox46.Text, f.TextBox51.Text, f.TextBox54.Text}
+        Dim t = Answering("4.7")
+        For Each m In {f.ToolStripMenuItem19, f.ToolStripMenuItem20, f.ToolStripMenuItem22}
+            m.Enabled = True                       ' the free licence disables X'mit Cable
+            m.PerformClick()
+        Next
+        t.Dispose()
+        Assert.Equal(before, {f.TextBox46.Text, f.TextBox51.Text, f.TextBox54.Text})
+        f.Dispose()
     End Sub
 
     <Fact>
@@ -93,6 +157,9 @@ Public Class SaveLoadTests
         Assert.Equal({"7", "0.2", "0.3"}, {f.TextBox46.Text, f.TextBox47.Text, f.TextBox48.Text})
         Assert.Equal({"5", "0.4", "0.5"}, {f.TextBox51.Text, f.TextBox49.Text, f.TextBox50.Text})
         Assert.Equal("0.2000", f.TextBox56.Text)  ' D = 1/Q
+        f.DoControlScript("Zofft:0.4,junk,")       ' a last item without a value ends the script
+        Assert.Equal("0.4", f.TextBox24.Text)
+        Assert.False(Field(Of Boolean)(f, "bStartUpFlg"))
         f.Dispose()
     End Sub
 
