@@ -416,6 +416,9 @@ Partial Public Class Form1
             TextBox35.Text = Str(Val(TextBox35.Text) / 2.0)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox35.Text = Str(Val(TextBox35.Text) / 10.0)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         ' Up/Down halve or double the value and PageUp/PageDown scale it by 10. Geometric steps
         ' are used because the allowed range spans 1e-13 to 1e13.
@@ -480,6 +483,9 @@ Partial Public Class Form1
             TextBox34.Text = Str(Val(TextBox34.Text) / 2.0)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox34.Text = Str(Val(TextBox34.Text) / 10.0)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         If Val(TextBox34.Text) < 0.0000000000001 Then TextBox34.Text = "1e-13"
         If Val(TextBox34.Text) > 10000000000000.0 Then TextBox34.Text = " 1e13"
@@ -532,6 +538,9 @@ Partial Public Class Form1
             TextBox33.Text = Str(Val(TextBox33.Text) / 2.0)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox33.Text = Str(Val(TextBox33.Text) / 10.0)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         If Val(TextBox33.Text) < 0.0000000000001 Then TextBox33.Text = "1e-13"
         If Val(TextBox33.Text) > 10000000000000.0 Then TextBox33.Text = " 1e13"
@@ -584,6 +593,9 @@ Partial Public Class Form1
             TextBox36.Text = Str(Val(TextBox36.Text) / 2.0)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox36.Text = Str(Val(TextBox36.Text) / 10.0)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         If Val(TextBox36.Text) < 0.0000000000001 Then TextBox36.Text = "1e-13"
         If Val(TextBox36.Text) > 10000000000000.0 Then TextBox36.Text = " 1e13"

@@ -302,6 +302,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox53_KeyUp(sender As Object, e As KeyEventArgs) Handles TextBox53.KeyUp
+        ' Other keys are typing: the text stays as typed.
+        If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down And e.KeyCode <> Keys.PageUp And e.KeyCode <> Keys.PageDown Then Exit Sub
         If e.KeyCode = Keys.Up Then
             TextBox53.Text = Str(Val(TextBox53.Text) + 0.01)
         End If
@@ -315,8 +317,8 @@ Partial Public Class Form1
             TextBox53.Text = Str(Val(TextBox53.Text) - 0.1)
         End If
 
-        ' Clamps the value to 0.01..99.99 after any key. The lower limit keeps this value above
-        ' zero.
+        ' Clamps the value to 0.01..99.99 after a step key. The lower limit keeps this value
+        ' above zero.
         If Val(TextBox53.Text) < 0.01 Then
             TextBox53.Text = "0.01"
         End If

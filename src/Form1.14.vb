@@ -280,6 +280,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub TextBox74_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox74.KeyUp
         Dim result As Double
+        ' Other keys are typing: the text stays as typed.
+        If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down And e.KeyCode <> Keys.PageUp And e.KeyCode <> Keys.PageDown Then Exit Sub
 
         result = Val(TextBox74.Text)
         If e.KeyCode = Windows.Forms.Keys.Up Then result = result + 0.01
@@ -522,6 +524,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub TextBox78_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox78.KeyUp
         Dim result As Double
+        ' Other keys are typing: the text stays as typed.
+        If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down And e.KeyCode <> Keys.PageUp And e.KeyCode <> Keys.PageDown Then Exit Sub
 
         result = Val(TextBox78.Text)
         If e.KeyCode = Windows.Forms.Keys.Up Then result = result + 0.1
@@ -664,6 +668,8 @@ Partial Public Class Form1
 
     Private Sub TextBox81_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox81.KeyUp
         Dim result As Double
+        ' Other keys are typing: the text stays as typed.
+        If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down And e.KeyCode <> Keys.PageUp And e.KeyCode <> Keys.PageDown Then Exit Sub
 
         result = Val(TextBox81.Text)
         If e.KeyCode = Windows.Forms.Keys.Up Then result = result + 0.1
@@ -753,6 +759,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub TextBox59_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox59.KeyUp
         Dim result As Double
+        ' Other keys are typing: the text stays as typed.
+        If e.KeyCode <> Keys.Up And e.KeyCode <> Keys.Down And e.KeyCode <> Keys.PageUp And e.KeyCode <> Keys.PageDown Then Exit Sub
 
         result = Val(TextBox59.Text)
         If e.KeyCode = Windows.Forms.Keys.Up Then

@@ -10,7 +10,7 @@ Partial Public Class Form1
         TextBox14.Text = KeyUpDownChangeTextData(TextBox14.Text, e.KeyCode, 0.001, 999.999, 0.001, 1)
     End Sub
     Private Sub TextBox14_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox14.MouseWheel
-        TextBox14.Text = MouseWheelChangeTextData(TextBox14.Text, e.Delta, 0, 99.99)
+        TextBox14.Text = MouseWheelChangeTextData(TextBox14.Text, e.Delta, 0.001, 999.999)
     End Sub
     Private Sub TextBox14_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox14.TextChanged
         ' No recalculation while bStartUpFlg is set, so filling in the initial values of the boxes

@@ -258,6 +258,9 @@ Partial Public Class Form1
             TextBox22.Text = Str(Val(TextBox22.Text) / 2)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox22.Text = Str(Val(TextBox22.Text) / 10)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         ' Up and Down double or halve the value, and PageUp and PageDown scale it by 10. This
         ' keeps a positive value positive.
@@ -323,6 +326,9 @@ Partial Public Class Form1
             TextBox23.Text = Str(Val(TextBox23.Text) / 2)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox23.Text = Str(Val(TextBox23.Text) / 10)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         ' The range for TextBox23 is 1e-13..1e13. Zero or unreadable text becomes the minimum.
         If Val(TextBox23.Text) < 0.0000000000001 Then TextBox23.Text = "1e-13"
@@ -408,6 +414,9 @@ Partial Public Class Form1
             TextBox21.Text = Str(Val(TextBox21.Text) / 2)
         ElseIf e.KeyCode = Keys.PageDown Then
             TextBox21.Text = Str(Val(TextBox21.Text) / 10)
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Exit Sub
         End If
         ' The range for TextBox21 is 1e-13..1e13. Zero or unreadable text becomes the minimum.
         If Val(TextBox21.Text) < 0.0000000000001 Then TextBox21.Text = "1e-13"

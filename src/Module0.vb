@@ -176,6 +176,9 @@ Module Module0
             val1 = val1 + incL
         ElseIf e = System.Windows.Forms.Keys.PageDown Then
             val1 = val1 - incL
+        Else
+            ' Other keys are typing: the text stays as typed.
+            Return s
         End If
 
         If (val1 < min) Then val1 = min
@@ -204,6 +207,8 @@ Module Module0
             val1 = val1 - incM
         ElseIf e = System.Windows.Forms.Keys.Right Then
             val1 = val1 + incM
+        Else
+            Return s
         End If
 
 

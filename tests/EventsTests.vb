@@ -41,6 +41,25 @@ Public Class EventsTests
         f.Close()
     End Sub
 
+    ' Typing leaves the text as typed; the arrow and page keys step it.
+    <Fact>
+    Public Sub TypedTextStaysAndArrowKeysStepTheValue()
+        Dim f = ShownForm1()
+        Dim keyUp = Sub(c As Control, k As Keys) GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        For Each b In {f.TextBox35, f.TextBox14, f.TextBox74}
+            b.Text = "0."
+            keyUp(b, Keys.OemPeriod)
+            Assert.Equal("0.", b.Text)
+        Next
+        f.TextBox35.Text = "0.5"
+        keyUp(f.TextBox35, Keys.Up)
+        Assert.Equal(1.0, Val(f.TextBox35.Text))
+        f.TextBox14.Text = "0.5"
+        keyUp(f.TextBox14, Keys.Up)
+        Assert.Equal(0.501, Val(f.TextBox14.Text), 9)
+        f.Close()
+    End Sub
+
     ' Save All Image captures the part of the form the screen shows (then asks for a file name).
     <Fact>
     Public Sub TheCaptureBehindSaveAllImageHoldsTheGraphs()
