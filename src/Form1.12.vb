@@ -122,10 +122,10 @@ Partial Public Class Form1
         ' samples per wave and scale 10 give 1000, so jj = 9 (512 < 1000) and n = 1024.
         n = 2 ^ (jj + 1)
         FFTN = n
-        ' Only the bins below the sweep start are cleared, because the loop overwrites every bin
-        ' from NoOfDataOfOneWave/4 upward.
-        Array.Clear(FFT2x, 0, CInt(CInt(NoOfDataOfOneWave) / 4))
-        Array.Clear(FFT2y, 0, CInt(CInt(NoOfDataOfOneWave) / 4))
+        ' Every bin is cleared: the loop writes only the bins from NoOfDataOfOneWave/4 to four
+        ' waves, and the response is read up to TextBox17 waves.
+        Array.Clear(FFT2x, 0, FFT2x.Length)
+        Array.Clear(FFT2y, 0, FFT2y.Length)
 
         ' The loop variable reuses NC, so the value read from TextBox28 or TextBox3 above is
         ' replaced. Each pass drives the receive chain with a Gaussian sine for one NC value and
@@ -322,7 +322,7 @@ Partial Public Class Form1
         If (Val(TextBox78.Text) < 0.1 Or Val(TextBox78.Text) > 99.9) And CheckBox43.Checked = True Then
             ss = ss & "52:BackingR Th,"
         End If
-        If (Val(TextBox62.Text) < 0.00001 Or Val(TextBox62.Text) > 200) And CheckBox31.Checked = True Then
+        If (Val(TextBox63.Text) < 0.00001 Or Val(TextBox63.Text) > 200) And CheckBox31.Checked = True Then
             ss = ss & "53:BackingR Z,"
         End If
         If (Val(TextBox60.Text) < 0.00001 Or Val(TextBox60.Text) > 200) And CheckBox31.Checked = True Then

@@ -121,7 +121,7 @@ Partial Public Class Form1
             ' The lower row here sits 10 pixels below the upper one, unlike the 2 pixel gap
             ' between rows in the grid modes.
             PictureBox10.Top = pboxheight + Countertop + 10
-            PictureBox12.Top = PictureBox11.Top
+            PictureBox12.Top = PictureBox10.Top
 
             PictureBox1.Height = pboxheight
             PictureBox3.Height = pboxheight

@@ -98,6 +98,32 @@ Public Class GraphsTests
         f.Close()
     End Sub
 
+    ' Out Only: four panes, one in each corner of the two rows and two columns.
+    <Fact>
+    Public Sub OutOnlyLayoutFillsTheFourCorners()
+        Dim f = ShownForm1()
+        SetField(f, "ChartAssMode", "OUT ONLY")
+        f.FormSizePosAdjust(150)
+        Dim corners = {f.PictureBox2, f.PictureBox11, f.PictureBox10, f.PictureBox12}.Select(Function(p) p.Location).Distinct()
+        Assert.Equal(4, corners.Count())
+        Assert.Equal(2, corners.Select(Function(p) p.X).Distinct().Count())
+        Assert.Equal(2, corners.Select(Function(p) p.Y).Distinct().Count())
+        f.Close()
+    End Sub
+
+    ' Frq.Resp. reads the response up to TextBox17 waves; no bin of an earlier run stays in it.
+    <Fact>
+    Public Sub FrequencyResponseBeyondFourWavesHoldsNoEarlierValues()
+        Dim f = ShownForm1()
+        f.Button2.PerformClick()
+        f.TextBox17.Text = "6"
+        Field(Of Double())(f, "FFT2x")(500) = 99
+        f.CalcFreqRespon()
+        Assert.Equal(0.0, Field(Of Double())(f, "FFT2x")(500))
+        Assert.True(Field(Of Double())(f, "FFT2x")(300) > 0)
+        f.Close()
+    End Sub
+
     ' Issue 12: a redraw keeps the received wave in Out.Couplant.
     <Fact>
     Public Sub DisplayRedrawsAReceivedWaveInOutCouplant()
