@@ -22,11 +22,11 @@ Partial Public Class Form1
             .FilterIndex = 1
             'OKをクリックしたとき
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' This comparison is case-sensitive, so a name typed as "photo.BMP" is refused.
-                If Path.GetExtension(.FileName) = ".bmp" Or
-                    Path.GetExtension(.FileName) = ".jpg" Or
-                    Path.GetExtension(.FileName) = ".gif" Or
-                    Path.GetExtension(.FileName) = ".tif" Then
+                ' The extension is compared in lower case, so "photo.BMP" is taken too.
+                If LCase(Path.GetExtension(.FileName)) = ".bmp" Or
+                    LCase(Path.GetExtension(.FileName)) = ".jpg" Or
+                    LCase(Path.GetExtension(.FileName)) = ".gif" Or
+                    LCase(Path.GetExtension(.FileName)) = ".tif" Then
                     Dim CollectFile As String = .FileName
                 Else
                     MsgBox("BPM,JPGを指定ください。", , "注意")
@@ -40,21 +40,21 @@ Partial Public Class Form1
             Dim CollectFile1 As String = .FileName
             If .FileName = "" Then Exit Sub
 
-            ' The format written follows FilterIndex, not the typed extension: "a.jpg" saved with
-            ' the BMP filter selected gets BMP data.
-            If .FilterIndex = 1 Then
+            ' The format written follows the extension, whichever filter is selected: "a.jpg"
+            ' gets JPEG data.
+            If LCase(Path.GetExtension(CollectFile1)) = ".bmp" Then
                 CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Bmp)
             End If
 
-            If .FilterIndex = 2 Then
+            If LCase(Path.GetExtension(CollectFile1)) = ".jpg" Then
                 CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
 
-            If .FilterIndex = 3 Then
+            If LCase(Path.GetExtension(CollectFile1)) = ".gif" Then
                 CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Gif)
             End If
 
-            If .FilterIndex = 4 Then
+            If LCase(Path.GetExtension(CollectFile1)) = ".tif" Then
                 CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Tiff)
             End If
 
@@ -133,6 +133,7 @@ myError:
         ' rc (100, 50, 200, 80) gives a 200×80 image of screen pixels (100,50) to (299,129). A
         ' zero or negative width or height fails in the Bitmap constructor.
         g.CopyFromScreen(rc.X, rc.Y, 0, 0, rc.Size)
+        g.Dispose()
         Return bmp
     End Function
     '引数なしのオーバーロード
