@@ -275,8 +275,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs on every key release, not only arrows, so typed text is clamped to 0.01...0.49 and
-    ''' reformatted after each key.
+    ''' Arrow and page keys step the value, clamped to 0.01...0.49 and shown with two decimals.
+    ''' Other keys leave the typed text as it is.
     ''' </summary>
     Private Sub TextBox74_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox74.KeyUp
         Dim result As Double
@@ -754,7 +754,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Only one of the four keys applies per release, and the value is always clamped to
+    ''' Only one of the four keys applies per release, and the stepped value is clamped to
     ''' 0.001...999.999 and shown with three decimals.
     ''' </summary>
     Private Sub TextBox59_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox59.KeyUp
