@@ -1,6 +1,5 @@
 Imports System.Net.Sockets
 
-Imports mwArraytmp
 Imports System.Runtime.InteropServices
 
 Imports System.Data.OleDb
