@@ -5,7 +5,7 @@ Imports System.Math
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "イベント処理...Page5"
+#Region "イベント処理"
 
     Private Sub TextBox43_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles TextBox43.MouseDoubleClick
         If e.Button = Windows.Forms.MouseButtons.Left Then

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' Issue 7: the jobs that the newly joined controls open, each reached through the control.
+' The jobs that the controls open, each reached through the control.
 Public Class EventsTests
 
     ' Raises a mouse event of a control as a user's click would (OnMouseClick, OnMouseDoubleClick).

@@ -1,4 +1,4 @@
-' Issue 6: spectra, peaks, distribution and the redraw, each through Form1's controls.
+' Spectra, peaks, distribution and the redraw, each through Form1's controls.
 Public Class GraphsTests
 
     Private Shared Function ArgMax(ByVal a() As Double, ByVal n As Integer) As Integer
@@ -124,7 +124,7 @@ Public Class GraphsTests
         f.Close()
     End Sub
 
-    ' Issue 12: a redraw keeps the received wave in Out.Couplant.
+    ' A redraw keeps the received wave in Out.Couplant.
     <Fact>
     Public Sub DisplayRedrawsAReceivedWaveInOutCouplant()
         Dim f = ShownForm1()
@@ -136,7 +136,7 @@ Public Class GraphsTests
         f.Close()
     End Sub
 
-    ' Issue 12: the first Calc.and Dsp. already gives the spectrum of a receive stage.
+    ' The first Calc.and Dsp. already gives the spectrum of a receive stage.
     <Fact>
     Public Sub OneCalcAndDispGivesTheAmpInputSpectrum()
         Dim f = ShownForm1()

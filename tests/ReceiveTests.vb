@@ -1,4 +1,4 @@
-' Issue 5: the receive chain XCO → XCI → XDI → XXI → XII → XAI and its reverse, through Form1's controls.
+' The receive chain XCO → XCI → XDI → XXI → XII → XAI and its reverse, through Form1's controls.
 Public Class ReceiveTests
 
     ' ‖a − b‖ / ‖b‖
@@ -112,7 +112,7 @@ Public Class ReceiveTests
         End Using
     End Function
 
-    ' Issue 12: Absolute writes each receive box from its own graph's range, and each box scales only its graph.
+    ' Absolute writes each receive box from its own graph's range, and each box scales only its graph.
     <Fact>
     Public Sub EachReceiveGraphTakesItsOwnGainBox()
         Dim f = ShownForm1()
@@ -133,7 +133,7 @@ Public Class ReceiveTests
         f.Close()
     End Sub
 
-    ' Issue 12: Absolute in a fresh window calculates first instead of dividing by an empty range.
+    ' Absolute in a fresh window calculates first instead of dividing by an empty range.
     <Fact>
     Public Sub AbsoluteBeforeAnyCalculationGivesNoNaN()
         Dim f = ShownForm1()

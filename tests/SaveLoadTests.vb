@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' Issue 8: what the program saves loads back (status, pulser wave), the Q answer and the script keys.
+' What the program saves loads back (status, pulser wave), the Q answer and the script keys.
 Public Class SaveLoadTests
 
     ' Modal dialogs block the test thread: a timer answers each one with Yes or OK, typing reply
@@ -163,7 +163,7 @@ Public Class SaveLoadTests
         f.Dispose()
     End Sub
 
-    ' Issue 11: Load Amp.Input reads back what Save Amp.Input wrote.
+    ' Load Amp.Input reads back what Save Amp.Input wrote.
     <Fact>
     Public Sub SavedAmpInputLoadsBackIntoXAI()
         Dim f = ShownForm1()
@@ -180,7 +180,7 @@ Public Class SaveLoadTests
         f.Dispose()
     End Sub
 
-    ' Issue 11: a file of another type is refused and XAI stays as it was.
+    ' A file of another type is refused and XAI stays as it was.
     <Fact>
     Public Sub LoadAmpInputRefusesAnotherFileType()
         Dim f = ShownForm1()

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' Form1 created directly, behind the licence check, as the tests and tries use it.
+' Form1 created directly, behind the licence check, as the tests use it.
 Module TestForms
     Function ShownForm1() As Form1
         UseShippedLastIni()

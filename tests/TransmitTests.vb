@@ -1,4 +1,4 @@
-' Issue 4: the transmit chain (CalcAndDisp, SetFuncType, ResetGroughGain) through Form1's controls.
+' The transmit chain (CalcAndDisp, SetFuncType, ResetGroughGain) through Form1's controls.
 Public Class TransmitTests
 
     ' True when the box's bitmap holds pixels of the trace colour.
