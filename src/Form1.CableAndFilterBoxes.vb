@@ -10,12 +10,12 @@ Partial Public Class Form1
 
     Private Sub ToolStripMenuItem20_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem20.Click
 
-        Dim strTemp As String
+        Dim sDelay As String
         Dim value As String = ""
         Dim retVal As String = ""
 
 
-        Dim str1, str2, str3 As String
+        Dim sAmpRef As String
 
         value = TextBox51.Text + " : " + TextBox50.Text + " : " + TextBox49.Text
         retVal = InputBox("Please input Receiver Cable Data as" + vbLf + _
@@ -31,31 +31,27 @@ Partial Public Class Form1
 
             ' The reply must have the form "delay : ra : rt" with two colons. The text before the
             ' first colon is the delay, the text between the colons is ra, and the rest is rt.
-            strTemp = Mid(retVal, 1, InStr(retVal, ":") - 1)
+            sDelay = Mid(retVal, 1, InStr(retVal, ":") - 1)
             retVal = Mid(retVal, InStr(retVal, ":") + 1)
-            str2 = Mid(retVal, 1, InStr(retVal, ":") - 1)
+            sAmpRef = Mid(retVal, 1, InStr(retVal, ":") - 1)
             retVal = Mid(retVal, InStr(retVal, ":") + 1)
 
 
             ' IsNumeric accepts the pieces with their surrounding spaces. They are trimmed only
             ' when written back to the text boxes.
-            If IsNumeric(strTemp) And IsNumeric(str2) And IsNumeric(retVal) Then
+            If IsNumeric(sDelay) And IsNumeric(sAmpRef) And IsNumeric(retVal) Then
                 ' Reflection coefficients must lie strictly inside -1..1. For example "4.7 : 0.5 :
                 ' -0.2" is accepted, but "4.7 : 1 : 0" is rejected because 1 is not below 1.
-                If Math.Abs(Val(str2)) >= 1 Or Math.Abs(Val(retVal)) >= 1 Then
+                If Math.Abs(Val(sAmpRef)) >= 1 Or Math.Abs(Val(retVal)) >= 1 Then
                     MsgBox("-1 < [Refrect values] <1  !", MsgBoxStyle.Exclamation, "caution")
                 Else
 
-                    str1 = Trim(strTemp)
-                    str2 = Trim(str2)
-                    str3 = Trim(retVal)
-                    value = str1 + ":" + str2 + ":" + str3
 
                     ' These assignments happen before the flag is raised. Each one can therefore
                     ' trigger a recalculation through its TextChanged handler when CheckBox29 is
                     ' ticked.
-                    TextBox51.Text = Trim(strTemp)
-                    TextBox50.Text = Trim(str2)
+                    TextBox51.Text = Trim(sDelay)
+                    TextBox50.Text = Trim(sAmpRef)
                     TextBox49.Text = Trim(retVal)
 
                     ' While the flag is set, the CheckedChanged and TextChanged handlers exit at
@@ -495,7 +491,7 @@ Partial Public Class Form1
         If bStartUpFlg Then Exit Sub
         Dim value As String = ""
         Dim retVal As String = ""
-        Dim str1, str2 As String
+        Dim str1 As String
 
 
         ' TextBox54 holds the low limit and TextBox53 holds the high limit. The dialog shows them
@@ -631,20 +627,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox57_MouseWheel(sender As Object, e As MouseEventArgs) Handles TextBox57.MouseWheel
-        ' strTmp is a Double, despite its name.
-        Dim strTmp As Double
-        strTmp = Val(TextBox57.Text)
+        Dim dValue As Double
+        dValue = Val(TextBox57.Text)
         ' Each wheel notch adds or subtracts 0.01, since 120 / 12000 = 0.01.
-        strTmp = strTmp + (e.Delta / 12000)
-        If strTmp < 0.0 Then
-            strTmp = 0.0
+        dValue = dValue + (e.Delta / 12000)
+        If dValue < 0.0 Then
+            dValue = 0.0
         End If
-        If strTmp > 0.99 Then
+        If dValue > 0.99 Then
             ' The string ".99" is converted to the Double 0.99 on assignment.
-            strTmp = ".99"
+            dValue = ".99"
         End If
         ' Always shown with two decimals, e.g. 0.5 is displayed as "0.50".
-        TextBox57.Text = Format(strTmp, "0.00")
+        TextBox57.Text = Format(dValue, "0.00")
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem24.Click

@@ -8,21 +8,21 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DataOpen(ByVal Index As String, ByVal sFileName As String)
 
-        Dim i, j, h2, h3, s, LL As Integer
-        Dim m, p, h1, zzzz1 As String
-        Dim sta(150), Titles, fWave, Read, Comment, Hankai As String
-        Dim DataN, Lamda, NoOfDataOfLamda, DataOffset, NoOfCycle, Resolution As Integer
+        Dim i, j, StartPoint, NoOfPoints, NoOfDataRead, SkipCount As Integer
+        Dim sControlText, sField, sWork As String
+        Dim sta(150), StartModes, fWave, Read, Comment, sDataPerLamda As String
+        Dim DataN, NoOfDataInFile, NoOfDataOfLamda, DataOffset, NoOfCycle, Resolution As Integer
         Dim Head1(150), Lines() As String
         Dim Tmp As Double
 
-        Titles = ""
+        StartModes = ""
         Call AllocateArrays()   '読み込み先の配列は、まだ計算していなければ Nothing
 
 
         Dim TypeSource As String = "STD"
-        ' Every runtime error below jumps to Error_Renamed, which reports it, restores the cursor
+        ' Every runtime error below jumps to myError, which reports it, restores the cursor
         ' and calls CalcAndDisp.
-        On Error GoTo Error_Renamed
+        On Error GoTo myError
 
         ' Passing a path skips the dialog and the extension check.
         If sFileName <> "" Then
@@ -81,7 +81,7 @@ Partial Public Class Form1
         If fWave = "" Or fWave = "*.csv" Or fWave = "*.wtf" Or fWave = "*.dat" Or fWave = "*.txt" Or fWave = "*.sta" Then Exit Sub
 
         Me.Text = "Pulser to Receiver /　送信から受信まで file=" & fWave
-        ' Exit_Renamed and Error_Renamed put the default cursor back.
+        ' Finish and myError put the default cursor back.
         Me.Cursor = Cursors.WaitCursor
 
         If Index = "RECEIVE" Then
@@ -112,21 +112,21 @@ Partial Public Class Form1
             ' the load here.
             If Not IsNumeric(Mid(Read, 1, InStr(Read, vbCrLf) - 1)) Then
                 MsgBox("This file is not Wave Data!!", MsgBoxStyle.Critical, "File not meet!")
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
             DataN = Val(Mid(Read, 1, InStr(Read, vbCrLf) - 1))
 
             ' The default is the current samples per wavelength. Cancel or an empty entry ends
             ' the load.
-            Hankai = InputBox("Input data number for one Lamda", "Lamda#", Str(NoOfDataOfOneWave))
-            If Hankai = "" Then GoTo Exit_Renamed
-            ' The file must hold at least Hankai samples per wavelength times the wave count in
+            sDataPerLamda = InputBox("Input data number for one Lamda", "Lamda#", Str(NoOfDataOfOneWave))
+            If sDataPerLamda = "" Then GoTo Finish
+            ' The file must hold at least sDataPerLamda samples per wavelength times the wave count in
             ' TextBox15. For example, 128 per wavelength and 4 waves need 512.
-            If DataN < Val(Hankai) * Val(TextBox15.Text) Then
+            If DataN < Val(sDataPerLamda) * Val(TextBox15.Text) Then
                 MsgBox("Total data is too enough" & Chr(13) & "change " & Chr(34) & "Width" & Chr(34) & "!", MsgBoxStyle.OkOnly, "Caution")
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
-            j = Val(Hankai)
+            j = Val(sDataPerLamda)
 
             Read = Mid(Read, InStr(Read, vbCrLf) + 1)
             ' Both buffers are cleared over 32767 entries, so samples from an earlier load do not
@@ -136,7 +136,7 @@ Partial Public Class Form1
             For i = 0 To DataN - 1
                 Read = Trim(Read)
                 ' Val ignores the LF at the start of each line, so CRLF files parse. A data line
-                ' without a CR gives Mid a negative length and jumps to Error_Renamed.
+                ' without a CR gives Mid a negative length and jumps to myError.
                 XXX(i) = Val(Mid(Read, 1, InStr(Read, vbCrLf) - 1))
                 Read = Mid(Read, InStr(Read, vbCrLf) + 1)
             Next i
@@ -163,7 +163,7 @@ Partial Public Class Form1
             Lines = Split(Read, vbCr)
             If Lines(0) <> "Amp input of P to R" Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
             Call Array.Clear(XAI, 0, XAI.Length)
             For i = 2 To UBound(Lines) - 1
@@ -179,25 +179,25 @@ Partial Public Class Form1
             Do While Read <> ""
                 Read = LTrim(Read)
                 ' A line without a space, or a last line without a CR, gives Mid a negative length
-                ' and jumps to Error_Renamed.
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
-                h1 = Trim(h1)
-                If i = 0 And h1 <> "0" Then
+                ' and jumps to myError.
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                sField = Trim(sField)
+                If i = 0 And sField <> "0" Then
                     MsgBox("This data is not Wave2K/3K ploted !!")
-                    GoTo Exit_Renamed
+                    GoTo Finish
                 End If
 
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
-                XXX(i) = Val(h1)
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                XXX(i) = Val(sField)
 
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(13)) - 1)
-                XXY(i) = Val(h1)
+                sField = Mid(Read, 1, InStr(Read, Chr(13)) - 1)
+                XXY(i) = Val(sField)
                 ' Accepts CR or CRLF line ends. A bare LF is not taken as a line end.
                 Read = Mid(Read, InStr(Read, Chr(13)) + 1)
                 If Mid(Read, 1, 1) = vbLf Then
@@ -231,7 +231,7 @@ Start:
                     My.Computer.FileSystem.WriteAllText(fWave, Read, False)
                 Else
                     sFileName = InputBox("Please change file path or name !", "Change", fWave)
-                    If sFileName = "" Then GoTo Exit_Renamed
+                    If sFileName = "" Then GoTo Finish
                     fWave = sFileName
                     If IO.File.Exists(fWave) Then
                         GoTo Start
@@ -247,32 +247,32 @@ Start:
 
         ElseIf Index = "REC2K" Then 'Searching 2000 point data
 
-            h1 = InputBox("Please input start point and data number?", "data #", "0," & Str(NoOfDataOfOneWave * Val(TextBox15.Text)))
-            h2 = CInt(Val(Mid(h1, 1, InStr(h1, ",") - 1)))
-            h3 = CInt(Val(Mid(h1, InStr(h1, ",") + 1)))
+            sField = InputBox("Please input start point and data number?", "data #", "0," & Str(NoOfDataOfOneWave * Val(TextBox15.Text)))
+            StartPoint = CInt(Val(Mid(sField, 1, InStr(sField, ",") - 1)))
+            NoOfPoints = CInt(Val(Mid(sField, InStr(sField, ",") + 1)))
 
             ' The count may not exceed NoOfDataOfOneWave times the waves in TextBox15. The start
             ' is not bounded.
-            If h3 > NoOfDataOfOneWave * Val(TextBox15.Text) Then
+            If NoOfPoints > NoOfDataOfOneWave * Val(TextBox15.Text) Then
                 MsgBox("TToo much data number!!")
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
 
-            ' Skips the first h2 lines, which use the same four-field layout as CnvREC2K.
-            For i = 0 To h2 - 1
+            ' Skips the first StartPoint lines, which use the same four-field layout as CnvREC2K.
+            For i = 0 To StartPoint - 1
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
-                h1 = Trim(h1)
-                If i = 0 And h1 <> "0" Then
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                sField = Trim(sField)
+                If i = 0 And sField <> "0" Then
                     MsgBox("This data is not Wave2K/3K ploted !!")
-                    GoTo Exit_Renamed
+                    GoTo Finish
                 End If
 
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
                 Read = Mid(Read, InStr(Read, Chr(13)) + 1)
@@ -281,25 +281,25 @@ Start:
                 End If
             Next i
 
-            For i = h2 To h2 + h3 - 1
+            For i = StartPoint To StartPoint + NoOfPoints - 1
                 Tmp = 0
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
-                h1 = Trim(h1)
-                If i = 0 And h1 <> "0" Then
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                sField = Trim(sField)
+                If i = 0 And sField <> "0" Then
                     MsgBox("This data is not Wave2K/3K ploted !!")
-                    GoTo Exit_Renamed
+                    GoTo Finish
                 End If
 
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
-                h1 = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
+                sField = Mid(Read, 1, InStr(Read, Chr(32)) - 1)
                 ' Tmp is 0 at this point, so the third field is stored negated: 0.25 becomes -0.25
-                ' in XCO(i - h2).
-                XCO(i - h2) = Tmp - Val(h1)
-                Tmp = Val(h1)
+                ' in XCO(i - StartPoint).
+                XCO(i - StartPoint) = Tmp - Val(sField)
+                Tmp = Val(sField)
                 Read = Mid(Read, InStr(Read, Chr(32)) + 1)
                 Read = LTrim(Read)
                 Read = Mid(Read, InStr(Read, Chr(13)) + 1)
@@ -322,29 +322,29 @@ Start:
             ' and data files, so either type passes here and in the STATUS check.
             If Mid(sta(0), 1, 10) <> Mid("DemoLab P to R Script File", 1, 10) Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
 
             If InStr(Read, "##-ControlText-##") <> 0 Then
                 ' "Text-##" is 7 characters, so the text starts right after the first marker and
                 ' runs to the next "##-Cont". For example, "##-ControlText-##RUN##-ControlText-##"
                 ' gives "RUN". For SCRIPT the text is only shown; STATUS also runs it.
-                m = Mid(Read, InStr(Read, "Text-##") + 7)
-                m = Mid(m, 1, InStr(m, "##-Cont") - 1)
-                TextBox43.Text = m
+                sControlText = Mid(Read, InStr(Read, "Text-##") + 7)
+                sControlText = Mid(sControlText, 1, InStr(sControlText, "##-Cont") - 1)
+                TextBox43.Text = sControlText
             Else
-                m = ""
+                sControlText = ""
             End If
 
         ElseIf Index = "STATUS" Then
             sta(0) = Mid(Read, 1, InStr(Read, ",") - 1)
             If Mid(sta(0), 1, 10) <> Mid("DemoLab P to R Data File =", 1, 10) Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
 
             ' Exactly 150 "label,value" records, each ended by CR, are read into Head1 and sta. A
-            ' shorter file makes Mid fail and jumps to Error_Renamed. sta(150) is never filled.
+            ' shorter file makes Mid fail and jumps to myError. sta(150) is never filled.
             i = 0
             Do
                 Head1(i) = Mid(Read, 1, InStr(Read, ",") - 1)
@@ -368,21 +368,21 @@ Start:
                 Button14.Enabled = True
                 ' Both help pages are opened when both exist.
                 If IO.File.Exists(My.Application.Info.DirectoryPath & "\Study.mht") Then
-                    p = Shell("Explorer.exe """ & My.Application.Info.DirectoryPath & "\Study.mht""", AppWinStyle.NormalFocus, False)
+                    Shell("Explorer.exe """ & My.Application.Info.DirectoryPath & "\Study.mht""", AppWinStyle.NormalFocus, False)
                 End If
                 If IO.File.Exists(My.Application.Info.DirectoryPath & "\StudyE.mht") Then
-                    p = Shell("Explorer.exe """ & My.Application.Info.DirectoryPath & "\StudyE.mht""", AppWinStyle.NormalFocus, False)
+                    Shell("Explorer.exe """ & My.Application.Info.DirectoryPath & "\StudyE.mht""", AppWinStyle.NormalFocus, False)
                 End If
             Else
                 TextBox42.Text = "to close, double click!" & vbCr & "ダブルクリックでこのボックスは消えます。"
             End If
 
             If InStr(Read, "##-ControlText-##") <> 0 Then
-                m = Mid(Read, InStr(Read, "Text-##") + 7)
-                m = Mid(m, 1, InStr(m, "##-Cont") - 1)
-                TextBox43.Text = m
+                sControlText = Mid(Read, InStr(Read, "Text-##") + 7)
+                sControlText = Mid(sControlText, 1, InStr(sControlText, "##-Cont") - 1)
+                TextBox43.Text = sControlText
             Else
-                m = ""
+                sControlText = ""
                 TextBox43.Text = ""
             End If
 
@@ -569,7 +569,7 @@ Start:
                 CheckBox19.Checked = False
             End If
 
-            ' A stored index outside the list raises an error and ends the load at Error_Renamed,
+            ' A stored index outside the list raises an error and ends the load at myError,
             ' so all later fields stay unset.
             If IsNumeric(sta(63)) Then
                 ListBox1.SelectedIndex = Val(sta(63))  'L Contral of Study
@@ -688,8 +688,8 @@ Start:
             If sta(84) <> " " And sta(84) = "ON" Then
                 CheckBox22.Checked = True   'Use source from Object
                 ToolStripMenuItem37.Checked = True
-                ' Titles collects the modes listed in the startup message.
-                Titles &= "Use Source Wave from Object" & vbCrLf
+                ' StartModes collects the modes listed in the startup message.
+                StartModes &= "Use Source Wave from Object" & vbCrLf
             Else
                 CheckBox22.Checked = False
                 ToolStripMenuItem37.Checked = False
@@ -894,14 +894,14 @@ Start:
             End If
             If sta(110) <> " " And sta(110) = "ON" Then
                 ReceveOnlyToolStripMenuItem.Checked = True   'In Receive Only 1 ON
-                Titles &= "In Receive Only Mode" & vbCrLf
+                StartModes &= "In Receive Only Mode" & vbCrLf
             Else
                 ReceveOnlyToolStripMenuItem.Checked = False   'In Receive Only 1 ON
             End If
 
             If sta(111) <> " " And sta(111) = "ON" Then
                 RefrectionInBackingBToolStripMenuItem.Checked = True   'Regulated current (Motional Impedance of Ultrasonicsound)
-                Titles &= "Include refrection from backing" & vbCrLf
+                StartModes &= "Include refrection from backing" & vbCrLf
             Else
                 RefrectionInBackingBToolStripMenuItem.Checked = False   'Regulated current (Motional Impedance of Ultrasonicsound)
             End If
@@ -920,7 +920,7 @@ Start:
             If sta(114) <> " " And sta(114) = "ON" Then
                 CheckBox34.Checked = True   'Regulated current (Motional Impedance of Ultrasonicsound)
                 ToolStripMenuItem31.Checked = True
-                Titles &= "Include Current Limit" & vbCrLf
+                StartModes &= "Include Current Limit" & vbCrLf
             Else
                 ToolStripMenuItem31.Checked = False
                 CheckBox34.Checked = False   'Regulated current (Motional Impedance of Ultrasonicsound)
@@ -1118,15 +1118,15 @@ Start:
             End If
 
 
-            If bStartUpFlg = True And Not (Titles = "") Then  'bStartUpFlgがTureであればメッセージを表示する.
-                MsgBox("Start width :" & Chr(13) & Chr(10) & Titles, MsgBoxStyle.Information, "Caution")
+            If bStartUpFlg = True And Not (StartModes = "") Then  'bStartUpFlgがTureであればメッセージを表示する.
+                MsgBox("Start width :" & Chr(13) & Chr(10) & StartModes, MsgBoxStyle.Information, "Caution")
             End If
             ' Repaints with the loaded values before any control script runs. The script runs
             ' while bStartUpFlg is still True.
             Call Me.Refresh()
 
-            If m <> "" Then
-                Call DoControlScript(m)
+            If sControlText <> "" Then
+                Call DoControlScript(sControlText)
             End If
 
             bStartUpFlg = False     'もどす
@@ -1138,23 +1138,23 @@ Start:
 
         ElseIf Index = "PULSER" Then
 
-            h1 = Mid(Read, 1, InStr(Read, vbCr) - 1)
+            sField = Mid(Read, 1, InStr(Read, vbCr) - 1)
             ' The first 10 characters of the first line must read "Pulser Wav".
-            If Mid(h1, 1, 10) <> Mid("Pulser Wave Data File =", 1, 10) Then
+            If Mid(sField, 1, 10) <> Mid("Pulser Wave Data File =", 1, 10) Then
                 MessageBox.Show("ファイルのタイプが異なります。", "注意", MessageBoxButtons.OK)
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
 
             ' Reads four header lines and stores the value after the first comma of each in sta.
-            ' sta(1) becomes NoOfDataOfLamda, sta(2) multiplies it into Lamda, and sta(3), when
+            ' sta(1) becomes NoOfDataOfLamda, sta(2) multiplies it into NoOfDataInFile, and sta(3), when
             ' numeric, is the first sample.
             i = 0
             Do
-                zzzz1 = Mid(Read, 1, InStr(Read, vbCr) - 1)
-                If InStr(zzzz1, ",") <> 0 Then
-                    zzzz1 = Mid(zzzz1, InStr(zzzz1, ",") + 1)
+                sWork = Mid(Read, 1, InStr(Read, vbCr) - 1)
+                If InStr(sWork, ",") <> 0 Then
+                    sWork = Mid(sWork, InStr(sWork, ",") + 1)
                 End If
-                sta(i) = zzzz1
+                sta(i) = sWork
                 Read = Mid(Read, InStr(Read, vbCr) + 1)
                 i = i + 1
             Loop Until i > 3
@@ -1164,13 +1164,13 @@ Start:
             If Val(sta(2)) < Val(TextBox15.Text) Then
                 Dim ret As Integer
                 ret = MessageBox.Show("Less numver of waves!" & vbCr & "Extend last data", "Caution", MessageBoxButtons.OKCancel)
-                If ret = System.Windows.Forms.DialogResult.Cancel Then GoTo Exit_Renamed
+                If ret = System.Windows.Forms.DialogResult.Cancel Then GoTo Finish
             End If
             bStartUpFlg = True
 
             NoOfDataOfLamda = Val(sta(1))
             ' Total samples taken from the file, for example 128 × 4 = 512.
-            Lamda = NoOfDataOfLamda * Val(sta(2))
+            NoOfDataInFile = NoOfDataOfLamda * Val(sta(2))
             If IsNumeric(sta(3)) Then
                 DataOffset = 1
                 XXX(0) = Val(sta(3))
@@ -1180,23 +1180,23 @@ Start:
             ' Each sample runs from after a comma to the next CR; the read then jumps to the next
             ' comma.
             Read = Mid(Read, InStr(Read, ",") + 1)
-            For i = DataOffset To Lamda - 1
-                zzzz1 = Strings.Left(Read, InStr(Read, vbCr) - 1)
-                XXX(i) = Val(zzzz1)
+            For i = DataOffset To NoOfDataInFile - 1
+                sWork = Strings.Left(Read, InStr(Read, vbCr) - 1)
+                XXX(i) = Val(sWork)
                 Read = Mid(Read, InStr(Read, ",") + 1)
             Next i
 
             ' Shifts the wave so it starts at 0: samples 0.3, 0.5, 0.4 become 0, 0.2, 0.1.
-            For i = 1 To Lamda - 1
+            For i = 1 To NoOfDataInFile - 1
                 XXX(i) = XXX(i) - XXX(0)
             Next i
             XXX(0) = 0
             ' Resamples to NoOfDataOfOneWave points per wave. With 128 file points per wave and 64
-            ' per wave on screen, XEXT(10) = XXX(20). Positions that would read past the Lamda
-            ' samples read repeat XXX(Lamda - 1).
+            ' per wave on screen, XEXT(10) = XXX(20). Positions that would read past the NoOfDataInFile
+            ' samples read repeat XXX(NoOfDataInFile - 1).
             For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
-                If i * NoOfDataOfLamda / CInt(NoOfDataOfOneWave) > Lamda - 1 Then
-                    XEXT(i) = XXX(Lamda - 1)
+                If i * NoOfDataOfLamda / CInt(NoOfDataOfOneWave) > NoOfDataInFile - 1 Then
+                    XEXT(i) = XXX(NoOfDataInFile - 1)
                 Else
                     XEXT(i) = XXX(i * NoOfDataOfLamda / CInt(NoOfDataOfOneWave))
                 End If
@@ -1206,21 +1206,21 @@ Start:
             bSourceCondtionAvalable = False
             bStartUpFlg = False
         ElseIf Index = "PULSERA" Then
-            h1 = Mid(Read, 1, InStr(Read, ",") - 1)
+            sField = Mid(Read, 1, InStr(Read, ",") - 1)
             ' Mid of "x-axis" with length 7 is just "x-axis", so the first field must be exactly
             ' "x-axis".
-            If Mid(h1, 1, 7) <> Mid("x-axis", 1, 7) Then
+            If Mid(sField, 1, 7) <> Mid("x-axis", 1, 7) Then
                 MessageBox.Show("File type error", "Caution", MessageBoxButtons.OK)
-                GoTo Exit_Renamed
+                GoTo Finish
             End If
 
             i = 0
             Do
-                zzzz1 = Mid(Read, 1, InStr(Read, ".") - 1)
-                If InStr(zzzz1, ",") <> 0 Then
-                    zzzz1 = Mid(zzzz1, InStr(zzzz1, ",") + 1)
+                sWork = Mid(Read, 1, InStr(Read, ".") - 1)
+                If InStr(sWork, ",") <> 0 Then
+                    sWork = Mid(sWork, InStr(sWork, ",") + 1)
                 End If
-                sta(i) = zzzz1
+                sta(i) = sWork
                 Read = Mid(Read, InStr(Read, vbLf) + 1)
                 i = i + 1
             Loop Until i > 1
@@ -1228,28 +1228,28 @@ Start:
 
             ' The input is "start,resolution,waves". Cancel returns an empty string and ends the
             ' load.
-            zzzz1 = InputBox("Please input 'start point' 'resolution' and 'wave number'", "caution", "10,128,4")
-            If zzzz1 = "" Then GoTo Exit_Renamed
+            sWork = InputBox("Please input 'start point' 'resolution' and 'wave number'", "caution", "10,128,4")
+            If sWork = "" Then GoTo Finish
             bStartUpFlg = True
-            LL = Val(Mid(zzzz1, 1, InStr(zzzz1, ",") - 1))
-            zzzz1 = Mid(zzzz1, InStr(zzzz1, ",") + 1)
-            Resolution = Val(Mid(zzzz1, 1, InStr(zzzz1, ",") - 1))
-            zzzz1 = Mid(zzzz1, InStr(zzzz1, ",") + 1)
-            ' After two cuts, zzzz1 holds only the last value. With no comma left, InStr returns 0
+            SkipCount = Val(Mid(sWork, 1, InStr(sWork, ",") - 1))
+            sWork = Mid(sWork, InStr(sWork, ",") + 1)
+            Resolution = Val(Mid(sWork, 1, InStr(sWork, ",") - 1))
+            sWork = Mid(sWork, InStr(sWork, ",") + 1)
+            ' After two cuts, sWork holds only the last value. With no comma left, InStr returns 0
             ' and Mid starts at 1, so "4" is read whole.
-            NoOfCycle = Val(Mid(zzzz1, InStr(zzzz1, ",") + 1))
+            NoOfCycle = Val(Mid(sWork, InStr(sWork, ",") + 1))
 
 
             Read = Mid(Read, InStr(Read, ",") + 1)
-            ' Skips LL records before the samples.
-            For i = 0 To LL - 1
-                zzzz1 = Strings.Left(Read, InStr(Read, vbLf) - 1)
+            ' Skips SkipCount records before the samples.
+            For i = 0 To SkipCount - 1
+                sWork = Strings.Left(Read, InStr(Read, vbLf) - 1)
                 Read = Mid(Read, InStr(Read, ",") + 1)
             Next i
             ' Reads waves × resolution samples, which is 4 × 128 = 512 with the default input.
             For i = 0 To NoOfCycle * Resolution - 1
-                zzzz1 = Strings.Left(Read, InStr(Read, vbLf) - 1)
-                XXX(i) = Val(zzzz1)
+                sWork = Strings.Left(Read, InStr(Read, vbLf) - 1)
+                XXX(i) = Val(sWork)
                 Read = Mid(Read, InStr(Read, ",") + 1)
             Next i
 
@@ -1258,12 +1258,12 @@ Start:
             For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox25.Text) - 1
                 XEXT(i) = XXX(0)
             Next i
-            ' With the defaults, s = 128 × 4 = 512 samples were read. Output positions that would
-            ' read past them repeat XXX(s - 1).
-            s = Resolution * NoOfCycle
+            ' With the defaults, NoOfDataRead = 128 × 4 = 512 samples were read. Output positions that would
+            ' read past them repeat XXX(NoOfDataRead - 1).
+            NoOfDataRead = Resolution * NoOfCycle
             For i = CInt(NoOfDataOfOneWave) * Val(TextBox25.Text) To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
-                If (i - CInt(NoOfDataOfOneWave) * Val(TextBox25.Text)) * Resolution / CInt(NoOfDataOfOneWave) > s - 1 Then
-                    XEXT(i) = XXX(s - 1)
+                If (i - CInt(NoOfDataOfOneWave) * Val(TextBox25.Text)) * Resolution / CInt(NoOfDataOfOneWave) > NoOfDataRead - 1 Then
+                    XEXT(i) = XXX(NoOfDataRead - 1)
                 Else
                     ' Counts from the end of the held stretch. With resolution 128 and 64 points
                     ' per wave, output 129 reads XXX(2).
@@ -1276,15 +1276,15 @@ Start:
             bStartUpFlg = False
         End If
 
-Exit_Renamed:
+Finish:
         Me.Cursor = Cursors.Default
         Exit Sub
 ' Reached only through On Error. A failed Mid, Val, array index, list index or file call in any
-' branch lands here. A normal finish leaves at Exit_Renamed and does not call CalcAndDisp.
-Error_Renamed:
+' branch lands here. A normal finish leaves at Finish and does not call CalcAndDisp.
+myError:
         If Err.Number <> 0 Then
-            zzzz1 = "Error # " & Str(Err.Number) & " was generated by " & Err.Source & vbCrLf & Err.Description
-            MsgBox(zzzz1, MsgBoxStyle.Information, "Error")
+            sWork = "Error # " & Str(Err.Number) & " was generated by " & Err.Source & vbCrLf & Err.Description
+            MsgBox(sWork, MsgBoxStyle.Information, "Error")
         End If
         Me.Cursor = Cursors.Default
 

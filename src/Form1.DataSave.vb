@@ -9,17 +9,17 @@ Partial Public Class Form1
     Private Sub DataSave(ByVal Index As String, ByVal sFileName As String)
         Dim i As Integer
         Dim s As String '文字列
-        Dim returnValue As String = ""
-        Dim NoOfData As Integer
-        Dim XP As Double
+        Dim sSavePath As String = ""
+        Dim NoOfCycle As Integer
+        Dim RunningSum As Double
         ' Val gives 0 for empty or non-numeric text. The ALL and AMP loops then run from 0 to -1
         ' and write only their headers.
-        NoOfData = Val(TextBox15.Text)
+        NoOfCycle = Val(TextBox15.Text)
         ' Any runtime error from here on jumps to Errhandle, which shows a message and restores
         ' the cursor. This includes a bad index, a failed number conversion or a failed write.
         On Error GoTo Errhandle
         If sFileName <> "" Then
-            returnValue = sFileName
+            sSavePath = sFileName
         Else
             With SaveFileDialog1
                 .RestoreDirectory = True                'ダイアログを閉じる前に現在のディレクトリ
@@ -50,27 +50,27 @@ Partial Public Class Form1
                 'ダイアログボックスを表示する
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' WAVE and PULSER accept only a .wtf name. Any other extension shows a message
-                    ' and skips to db9 with returnValue still empty, so nothing is saved.
+                    ' and skips to CheckFileName with sSavePath still empty, so nothing is saved.
                     If Mid(Index, 1, 4) = "WAVE" Or Index = "PULSER" Then
-                        If System.IO.Path.GetExtension(.FileName) = ".wtf" Then returnValue = .FileName Else MsgBox("Can be use WTF only", , "Caution") : GoTo db9
+                        If System.IO.Path.GetExtension(.FileName) = ".wtf" Then sSavePath = .FileName Else MsgBox("Can be use WTF only", , "Caution") : GoTo CheckFileName
                     ElseIf Index = "SCRIPT" Then
                         ' The extension test is an ordinary string comparison against the
                         ' lower-case forms listed.
-                        If System.IO.Path.GetExtension(.FileName) = ".txt" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then returnValue = .FileName Else MsgBox("Can be use TXT,DAT only", , "Caution") : GoTo db9
+                        If System.IO.Path.GetExtension(.FileName) = ".txt" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then sSavePath = .FileName Else MsgBox("Can be use TXT,DAT only", , "Caution") : GoTo CheckFileName
                     Else
-                        If System.IO.Path.GetExtension(.FileName) = ".csv" Or System.IO.Path.GetExtension(.FileName) = ".sta" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then returnValue = .FileName Else MsgBox("Can be use TXT,CSV DAT only", , "Caution") : GoTo db9
+                        If System.IO.Path.GetExtension(.FileName) = ".csv" Or System.IO.Path.GetExtension(.FileName) = ".sta" Or System.IO.Path.GetExtension(.FileName) = ".dat" Then sSavePath = .FileName Else MsgBox("Can be use TXT,CSV DAT only", , "Caution") : GoTo CheckFileName
                     End If
                 Else
                     ' A cancelled dialog saves nothing, whatever name it still holds.
-                    GoTo db9
+                    GoTo CheckFileName
                 End If
-                returnValue = .FileName
+                sSavePath = .FileName
             End With
-db9:
+CheckFileName:
             ' An empty name or a bare wildcard pattern such as "*.csv" ends the save here. The
             ' title bar shows the file name only on this interactive path. With a caller-supplied
             ' name the title is left unchanged.
-            If returnValue = "" Or returnValue = "*.csv" Or returnValue = "*.wtf" Or returnValue = "*.sta" Or returnValue = "*.dat" Or returnValue = "*.txt" Then Exit Sub Else Me.Text = "Pulser to Receiver /　送信から受信まで file=" & returnValue
+            If sSavePath = "" Or sSavePath = "*.csv" Or sSavePath = "*.wtf" Or sSavePath = "*.sta" Or sSavePath = "*.dat" Or sSavePath = "*.txt" Then Exit Sub Else Me.Text = "Pulser to Receiver /　送信から受信まで file=" & sSavePath
 
         End If
 
@@ -108,25 +108,25 @@ db9:
             Else
                 ' Any other seventh character writes the running sum instead of the samples. For
                 ' example, 0.1, 0.2, -0.1 are written as 0.1, 0.3, 0.2.
-                XP = 0
+                RunningSum = 0
                 For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
                     If Mid(Index, 5, 2) = "XX" Then
-                        XP = XP + XX(i)
+                        RunningSum = RunningSum + XX(i)
                     ElseIf Mid(Index, 5, 2) = "OP" Then
-                        XP = XP + XOP(i)
+                        RunningSum = RunningSum + XOP(i)
                     ElseIf Mid(Index, 5, 2) = "DO" Then
-                        XP = XP + XDO(i)
+                        RunningSum = RunningSum + XDO(i)
                     ElseIf Mid(Index, 5, 2) = "CO" Then
-                        XP = XP + XCO(i)
+                        RunningSum = RunningSum + XCO(i)
                     ElseIf Mid(Index, 5, 2) = "AI" Then
-                        XP = XP + XAI(i)
+                        RunningSum = RunningSum + XAI(i)
                     End If
-                    s = s & Format(XP, "0.000000") & vbCrLf
+                    s = s & Format(RunningSum, "0.000000") & vbCrLf
                 Next
             End If
         ElseIf Index = "SCRIPT" Then
             ' Non-WAVE files end lines with a bare CR, while WAVE files use CR LF.
-            s = "DemoLab P to R Script File =," & returnValue & vbCr
+            s = "DemoLab P to R Script File =," & sSavePath & vbCr
             s = s & "Date:," & Now.ToString & vbCr
             ' The control text is wrapped between identical markers, so its content can span
             ' several lines.
@@ -134,7 +134,7 @@ db9:
         ElseIf Index = "STATUS" Then
             ' Each STATUS line is a label, a comma and a value. Adding new entries at the end
             ' keeps the position of existing lines unchanged.
-            s = "DemoLab P to R Data File =," & returnValue & vbCr
+            s = "DemoLab P to R Data File =," & sSavePath & vbCr
             s = s & "Date:," & Now.ToString & vbCr
             s = s & "Pulser Type:," & sFuncType & vbCr
             s = s & "Data Number/Cycle =," & Str(NoOfDataOfOneWave) & vbCr
@@ -371,7 +371,7 @@ db9:
                 If TextBox42.Text <> "comment" And TextBox42.Text <> "" Then s = s & "#-#Comment#-#" & TextBox42.Text & "#-#Comment#-#" & vbCr
             End If
         ElseIf Index = "PULSER" Then
-            s = "Pulser Wave Data File =," & returnValue & vbCr
+            s = "Pulser Wave Data File =," & sSavePath & vbCr
             s = s & "Data Number/Cycle =," & Str(NoOfDataOfOneWave) & vbCr
             s = s & "Number Cycle=," & TextBox15.Text & vbCr
             For i = 0 To CInt(NoOfDataOfOneWave) * Val(TextBox15.Text) - 1
@@ -404,28 +404,28 @@ db9:
             s = s & ("No.  , Pulser Intl. , After CR , Internal Press. , from X'tal , from Delay , from Couplant , to Couplant , to Delay , to X'tal , X'tal Intg. , after CR ," & " =AMP Input" & vbCr)
             ' The row count is samples per cycle times the cycle count read at the start, the same
             ' count used for WAVE files.
-            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfData - 1
+            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfCycle - 1
                 s = s & Str(i) & " , " & Str(XX(i)) & " , " & Str(XCR(i)) & " , " & Str(XIP(i)) & " , " & Str(XOP(i)) & " , " & Str(XDO(i)) & " , " & Str(XCO(i)) & " , " & Str(XCI(i)) & " , " & Str(XDI(i)) & " , " & Str(XXI(i)) & " , " & Str(XII(i)) & " , " & Str(XAI(i)) & vbCr
             Next
         ElseIf Index = "AMP" Then
             s = "Amp input of P to R" & vbCr
             s = s & ("No.  , Amp.Input" & vbCr)
-            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfData - 1
+            For i = 0 To CInt(NoOfDataOfOneWave) * NoOfCycle - 1
                 s = s & Str(i) & " , " & Str(XAI(i)) & vbCr
             Next
-        Else : GoTo db99
+        Else : GoTo RestoreCursor
         End If
         ' The first write replaces any existing file and the second appends a trailer line. WAVE
         ' text ends in CR LF, so its trailer starts on a fresh line.
         If Mid(Index, 1, 4) = "WAVE" Then
             ' WTF files are written as ASCII, and any non-ASCII character would not survive.
-            My.Computer.FileSystem.WriteAllText(returnValue, s, False, System.Text.Encoding.ASCII)
-            My.Computer.FileSystem.WriteAllText(returnValue, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True, System.Text.Encoding.ASCII)
-        Else : My.Computer.FileSystem.WriteAllText(returnValue, s, False)
-            My.Computer.FileSystem.WriteAllText(returnValue, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True)
+            My.Computer.FileSystem.WriteAllText(sSavePath, s, False, System.Text.Encoding.ASCII)
+            My.Computer.FileSystem.WriteAllText(sSavePath, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True, System.Text.Encoding.ASCII)
+        Else : My.Computer.FileSystem.WriteAllText(sSavePath, s, False)
+            My.Computer.FileSystem.WriteAllText(sSavePath, "LastData,(R)Example Acoustics Co.Ltd.2012/3/8", True)
         End If
 ' An Index that matches no branch jumps here and writes nothing. Only the cursor is restored.
-db99:
+RestoreCursor:
         Cursor = Cursors.Default
 Finish:
         Exit Sub '正常終了

@@ -127,15 +127,15 @@ Partial Public Class Form1
     Private Sub TextBox26_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox26.TextChanged
         If bStartUpFlg Then Exit Sub
         ' Assigning TextBox26.Text below raises TextChanged again before this call goes on. The
-        ' nested call reads the clamped text back into nnx and runs CalcAndDisp. An out-of-range
-        ' entry therefore gets calculated twice, and nnx ends up matching the text shown, 5 to 16.
-        nnx = CInt(Val(TextBox26.Text))
-        If nnx > 16 Then
-            nnx = 30
+        ' nested call reads the clamped text back into NoOfReflections and runs CalcAndDisp. An out-of-range
+        ' entry therefore gets calculated twice, and NoOfReflections ends up matching the text shown, 5 to 16.
+        NoOfReflections = CInt(Val(TextBox26.Text))
+        If NoOfReflections > 16 Then
+            NoOfReflections = 30
             TextBox26.Text = "16"
         End If
-        If nnx < 5 Then
-            nnx = 5
+        If NoOfReflections < 5 Then
+            NoOfReflections = 5
             TextBox26.Text = "5"
         End If
         ' The form is repainted so the clamped text is visible before the calculation runs.

@@ -35,15 +35,15 @@ Partial Public Class Form1
 
         'グラフの高さを求める
         Dim gh As Single
-        Dim p目 As Single
-        p目 = 0
-        ' p目 is the top of the first row, 8 pixels below the bottom of Button2.
-        p目 = p目 + (Button2.Top + Button2.Height + 8.0F)      '次のグラフの位置
-        ' Each row takes gh plus a 2 pixel gap, so the rows are spaced (Me.Height - p目 - 36) / h
+        Dim p0 As Single
+        p0 = 0
+        ' p0 is the top of the first row, 8 pixels below the bottom of Button2.
+        p0 = p0 + (Button2.Top + Button2.Height + 8.0F)      '次のグラフの位置
+        ' Each row takes gh plus a 2 pixel gap, so the rows are spaced (Me.Height - p0 - 36) / h
         ' apart and the last one ends 36 above Me.Height. For example, Me.Height 600 with
-        ' Button2.Top 10 and Button2.Height 30 gives p目 48, and with h = 3, gh = 516 / 3 - 2 =
+        ' Button2.Top 10 and Button2.Height 30 gives p0 48, and with h = 3, gh = 516 / 3 - 2 =
         ' 170.
-        gh = (Me.Height - p目 - 28 - 8) / h - 2      'グラフの高さ - 余白
+        gh = (Me.Height - p0 - 28 - 8) / h - 2      'グラフの高さ - 余白
         Dim p1 As Single
         Dim p2 As Single
         Dim p3 As Single
@@ -51,7 +51,7 @@ Partial Public Class Form1
         Dim p5 As Single
         ' Each row starts gh + 2 below the one before. With the numbers above, p1 = 220, p2 = 392,
         ' and the third row ends at 562.
-        p1 = gh + p目 + 2                '2個目のグラフの位置
+        p1 = gh + p0 + 2                '2個目のグラフの位置
         p2 = gh + p1 + 2                 '3個目のグラフの位置
         p3 = gh + p2 + 2                 '4個目のグラフの位置
         ' p4 and p5 are computed for every h but are only read when h is 5 or 6.
@@ -96,44 +96,44 @@ Partial Public Class Form1
         'グラフの配置
         '1段目
         If TextBox85.Text = "1" Then
-            ' TextBox85 is the left slot of the top row, at p目. Each slot is matched as an exact
+            ' TextBox85 is the left slot of the top row, at p0. Each slot is matched as an exact
             ' string against "1" to "12". Empty text, spaces, leading zeros or any other value
             ' leave the slot empty.
             PictureBox1.Left = 2
-            PictureBox1.Top = p目
+            PictureBox1.Top = p0
         ElseIf TextBox85.Text = "2" Then
             PictureBox2.Left = 2
-            PictureBox2.Top = p目
+            PictureBox2.Top = p0
         ElseIf TextBox85.Text = "3" Then
             PictureBox3.Left = 2
-            PictureBox3.Top = p目
+            PictureBox3.Top = p0
         ElseIf TextBox85.Text = "4" Then
             PictureBox4.Left = 2
-            PictureBox4.Top = p目
+            PictureBox4.Top = p0
         ElseIf TextBox85.Text = "5" Then
             PictureBox5.Left = 2
-            PictureBox5.Top = p目
+            PictureBox5.Top = p0
         ElseIf TextBox85.Text = "6" Then
             PictureBox6.Left = 2
-            PictureBox6.Top = p目
+            PictureBox6.Top = p0
         ElseIf TextBox85.Text = "7" Then
             PictureBox7.Left = 2
-            PictureBox7.Top = p目
+            PictureBox7.Top = p0
         ElseIf TextBox85.Text = "8" Then
             PictureBox8.Left = 2
-            PictureBox8.Top = p目
+            PictureBox8.Top = p0
         ElseIf TextBox85.Text = "9" Then
             PictureBox9.Left = 2
-            PictureBox9.Top = p目
+            PictureBox9.Top = p0
         ElseIf TextBox85.Text = "10" Then
             PictureBox10.Left = 2
-            PictureBox10.Top = p目
+            PictureBox10.Top = p0
         ElseIf TextBox85.Text = "11" Then
             PictureBox11.Left = 2
-            PictureBox11.Top = p目
+            PictureBox11.Top = p0
         ElseIf TextBox85.Text = "12" Then
             PictureBox12.Left = 2
-            PictureBox12.Top = p目
+            PictureBox12.Top = p0
         End If
 
 
@@ -183,45 +183,45 @@ Partial Public Class Form1
 
         '2段目
         If TextBox88.Text = "1" Then
-            ' TextBox88 is the right slot of the top row, at p目. The right column starts at
+            ' TextBox88 is the right slot of the top row, at p0. The right column starts at
             ' (Me.Width - 16) / 2 + 2, while the left column is always at 2. For example, Me.Width
             ' 816 gives 402. The division yields a Double, which is rounded when it is stored in
             ' Left.
             PictureBox1.Left = (Me.Width - 16) / 2 + 2
-            PictureBox1.Top = p目
+            PictureBox1.Top = p0
         ElseIf TextBox88.Text = "2" Then
             PictureBox2.Left = (Me.Width - 16) / 2 + 2
-            PictureBox2.Top = p目
+            PictureBox2.Top = p0
         ElseIf TextBox88.Text = "3" Then
             PictureBox3.Left = (Me.Width - 16) / 2 + 2
-            PictureBox3.Top = p目
+            PictureBox3.Top = p0
         ElseIf TextBox88.Text = "4" Then
             PictureBox4.Left = (Me.Width - 16) / 2 + 2
-            PictureBox4.Top = p目
+            PictureBox4.Top = p0
         ElseIf TextBox88.Text = "5" Then
             PictureBox5.Left = (Me.Width - 16) / 2 + 2
-            PictureBox5.Top = p目
+            PictureBox5.Top = p0
         ElseIf TextBox88.Text = "6" Then
             PictureBox6.Left = (Me.Width - 16) / 2 + 2
-            PictureBox6.Top = p目
+            PictureBox6.Top = p0
         ElseIf TextBox88.Text = "7" Then
             PictureBox7.Left = (Me.Width - 16) / 2 + 2
-            PictureBox7.Top = p目
+            PictureBox7.Top = p0
         ElseIf TextBox88.Text = "8" Then
             PictureBox8.Left = (Me.Width - 16) / 2 + 2
-            PictureBox8.Top = p目
+            PictureBox8.Top = p0
         ElseIf TextBox88.Text = "9" Then
             PictureBox9.Left = (Me.Width - 16) / 2 + 2
-            PictureBox9.Top = p目
+            PictureBox9.Top = p0
         ElseIf TextBox88.Text = "10" Then
             PictureBox10.Left = (Me.Width - 16) / 2 + 2
-            PictureBox10.Top = p目
+            PictureBox10.Top = p0
         ElseIf TextBox88.Text = "11" Then
             PictureBox11.Left = (Me.Width - 16) / 2 + 2
-            PictureBox11.Top = p目
+            PictureBox11.Top = p0
         ElseIf TextBox88.Text = "12" Then
             PictureBox12.Left = (Me.Width - 16) / 2 + 2
-            PictureBox12.Top = p目
+            PictureBox12.Top = p0
         End If
 
 

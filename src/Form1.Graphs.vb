@@ -14,15 +14,15 @@ Partial Public Class Form1
     End Sub
 
     ' スペクトル x(0..range) を描く (消去しない)。scale ごと (基本周波数の倍数) に目盛り。"LOG" は最大値を 0dB、-60dB まで
-    Private Sub DrawFFT(ByVal pic As PictureBox, ByRef x() As Double, ByVal range As Integer, ByVal scale As Double, ByVal cl As Color, ByVal sLine As String, ByVal wType As String, ByVal max As Double, ByVal min As Double, ByVal label As String)
+    Private Sub DrawFFT(ByVal pic As PictureBox, ByRef x() As Double, ByVal range As Integer, ByVal scale As Double, ByVal cl As Color, ByVal sLine As String, ByVal sScale As String, ByVal max As Double, ByVal min As Double, ByVal label As String)
         Dim i As Integer
         Dim y() As Double
         Dim gr As Graph
         ReDim y(range)
         For i = 0 To range
-            If wType = "LOG" Then y(i) = 20 * Log10(Math.Max(x(i), max * 0.001) / max) Else y(i) = x(i)
+            If sScale = "LOG" Then y(i) = 20 * Log10(Math.Max(x(i), max * 0.001) / max) Else y(i) = x(i)
         Next
-        If wType = "LOG" Then max = 0 : min = -60
+        If sScale = "LOG" Then max = 0 : min = -60
         gr = New Graph(pic, 0.0#, range, min, max, 20, 20)
         gr.Line(0.0#, min, range, min, Color.DarkGray, 1)
         '目盛り
@@ -39,7 +39,7 @@ Partial Public Class Form1
     'FFT2 (ListBox2 の段) : CalcFFT1 と同じ
     Private Sub CalcFFT2()
 
-        Dim nyquist As Integer
+        Dim NoOfSamples As Integer
 
         If bStartUpFlg Then Exit Sub
 
@@ -69,33 +69,33 @@ Partial Public Class Form1
 
         FFTN = nowdiv
 
-        nyquist = NoOfDataOfOneWave * repeats
+        NoOfSamples = NoOfDataOfOneWave * repeats
 
         Array.Clear(FFT2y, 0, nowdiv)
         Array.Clear(FFT2x, 0, nowdiv)
         Select Case ListBox2.SelectedIndex
             Case 0  'source pulse   original 
-                Array.Copy(XX, FFT2x, nyquist)
+                Array.Copy(XX, FFT2x, NoOfSamples)
             Case 1  'mematr intgr.  CR*ZCO
-                Array.Copy(XCR, FFT2x, nyquist)
+                Array.Copy(XCR, FFT2x, NoOfSamples)
             Case 2  'mem inside  
-                Array.Copy(XIP, FFT2x, nyquist)
+                Array.Copy(XIP, FFT2x, NoOfSamples)
             Case 3  'mem out delay  CR*ZC0
-                Array.Copy(XOP, FFT2x, nyquist)
+                Array.Copy(XOP, FFT2x, NoOfSamples)
             Case 4  'out xtal 
-                Array.Copy(XDO, FFT2x, nyquist)
+                Array.Copy(XDO, FFT2x, NoOfSamples)
             Case 5  'out couplant 
-                Array.Copy(XCO, FFT2x, nyquist)
+                Array.Copy(XCO, FFT2x, NoOfSamples)
             Case 6  'LOAD at crystal
-                Array.Copy(XDI, FFT2x, nyquist)
+                Array.Copy(XDI, FFT2x, NoOfSamples)
             Case 7  'current at crystal
-                Array.Copy(XXI, FFT2x, nyquist)
+                Array.Copy(XXI, FFT2x, NoOfSamples)
             Case 8  'charge
-                Array.Copy(XII, FFT2x, nyquist)
+                Array.Copy(XII, FFT2x, NoOfSamples)
             Case 9  'amp in/out
-                Array.Copy(XAI, FFT2x, nyquist)
+                Array.Copy(XAI, FFT2x, NoOfSamples)
             Case Else
-                Array.Copy(XX, FFT2x, nyquist)
+                Array.Copy(XX, FFT2x, NoOfSamples)
         End Select
 
         If FFTwinType = "Hamming" Then
@@ -321,7 +321,7 @@ Partial Public Class Form1
         m = 2 * 1.3806488E-23 / (n * p) ^ 2                    'Boltzmann : 最頻値が n*p になる質量 (T=1)
         ReDim DSTRBTN(n)
         For k = 0 To n
-            If RadioButton17.Checked Then DSTRBTN(k) = NominalDistribution(n * p, Sqrt(n * p * (1 - p)), k)
+            If RadioButton17.Checked Then DSTRBTN(k) = NormalDistribution(n * p, Sqrt(n * p * (1 - p)), k)
             If RadioButton18.Checked Then DSTRBTN(k) = PoisonDistribution(n * p, k)
             If RadioButton19.Checked Then DSTRBTN(k) = VelocityDistribution("AVE", k, m, 1)
             If RadioButton20.Checked Then DSTRBTN(k) = BinominalDistribution(n, k, p)

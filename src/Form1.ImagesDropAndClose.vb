@@ -27,7 +27,6 @@ Partial Public Class Form1
                     LCase(Path.GetExtension(.FileName)) = ".jpg" Or
                     LCase(Path.GetExtension(.FileName)) = ".gif" Or
                     LCase(Path.GetExtension(.FileName)) = ".tif" Then
-                    Dim CollectFile As String = .FileName
                 Else
                     MsgBox("BPM,JPGを指定ください。", , "注意")
                     Exit Sub
@@ -37,25 +36,25 @@ Partial Public Class Form1
             End If
 
 
-            Dim CollectFile1 As String = .FileName
+            Dim ImageFile As String = .FileName
             If .FileName = "" Then Exit Sub
 
             ' The format written follows the extension, whichever filter is selected: "a.jpg"
             ' gets JPEG data.
-            If LCase(Path.GetExtension(CollectFile1)) = ".bmp" Then
-                CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Bmp)
+            If LCase(Path.GetExtension(ImageFile)) = ".bmp" Then
+                CapImage.Save(ImageFile, System.Drawing.Imaging.ImageFormat.Bmp)
             End If
 
-            If LCase(Path.GetExtension(CollectFile1)) = ".jpg" Then
-                CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Jpeg)
+            If LCase(Path.GetExtension(ImageFile)) = ".jpg" Then
+                CapImage.Save(ImageFile, System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
 
-            If LCase(Path.GetExtension(CollectFile1)) = ".gif" Then
-                CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Gif)
+            If LCase(Path.GetExtension(ImageFile)) = ".gif" Then
+                CapImage.Save(ImageFile, System.Drawing.Imaging.ImageFormat.Gif)
             End If
 
-            If LCase(Path.GetExtension(CollectFile1)) = ".tif" Then
-                CapImage.Save(CollectFile1, System.Drawing.Imaging.ImageFormat.Tiff)
+            If LCase(Path.GetExtension(ImageFile)) = ".tif" Then
+                CapImage.Save(ImageFile, System.Drawing.Imaging.ImageFormat.Tiff)
             End If
 
         End With
@@ -139,10 +138,8 @@ myError:
     '引数なしのオーバーロード
     Private Function CapterImage() As Image
         'スクリーンイメージの取得
-        Dim bmp As Image = _
-            CapterImage(My.Computer.Screen.Bounds)
         ' Screen.Bounds covers the primary screen only.
-        Return bmp
+        Return CapterImage(My.Computer.Screen.Bounds)
     End Function
     'キャプチャ コマンド
     Public Sub AraCapturetoImage(x As Integer, y As Integer, w As Integer, h As Integer)
@@ -172,11 +169,9 @@ myError:
     '--------DRAGS----------------------------
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
         Dim sArr() As String
-        Dim [String] As String
         sArr = DirectCast(e.Data.GetData("FileDrop", False), String())
         ' Only the first dropped file is opened. Any others are ignored.
-        [String] = sArr(0)
-        DataOpen("STATUS", [String])
+        DataOpen("STATUS", sArr(0))
     End Sub
 
     Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
@@ -190,7 +185,7 @@ myError:
     '---------EXIT-------------------
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
-        DataSave("STATUS", Environment.CurrentDirectory.ToString & "\Last.ini")
+        DataSave("STATUS", Environment.CurrentDirectory & "\Last.ini")
     End Sub
 
 End Class

@@ -7,16 +7,16 @@ Partial Public Class Form1
 
         '二重起動チェック
         Dim crProcess As String
-        Dim errob As System.Diagnostics.Process()
+        Dim SameNameProcesses As System.Diagnostics.Process()
         Dim mResult As MsgBoxResult
 
         '起動プロセスと同じ名称のプロセスを取得
         crProcess = System.Diagnostics.Process.GetCurrentProcess.ProcessName
         ' The list includes this process itself, so a count above 1 means another process with the
         ' same name is running.
-        errob = System.Diagnostics.Process.GetProcessesByName(crProcess)
+        SameNameProcesses = System.Diagnostics.Process.GetProcessesByName(crProcess)
         '同じプロセスがある場合　続けますか？
-        If errob.Length > 1 Then
+        If SameNameProcesses.Length > 1 Then
             ' OK continues and Cancel ends. Chr(13) breaks the message into lines.
             mResult = MsgBox("既に起動しています。" + Chr(13) + "このまま続けますか？Yes" + Chr(13) + "中止しますか？Cancel", MsgBoxStyle.OkCancel, "選択")
             ' End stops the process at once, without running the rest of this routine or the form
@@ -503,7 +503,7 @@ Partial Public Class Form1
         Me.Text = Me.Text & "  (C)Sample Works Inc."
 
         'ファイルオープン
-        DataOpen("STATUS", Environment.CurrentDirectory.ToString + "\Last.ini")
+        DataOpen("STATUS", Environment.CurrentDirectory + "\Last.ini")
 
         '励起条件は最低1つ必要
         If (RadioButton1.Checked Or
@@ -554,7 +554,7 @@ Partial Public Class Form1
     'FFTのみ＆表示
     Private Sub CalcFFT1()
 
-        Dim nyquist As Integer
+        Dim NoOfSamples As Integer
 
         If bStartUpFlg Then Exit Sub
 
@@ -596,10 +596,10 @@ Partial Public Class Form1
 
         FFTN = nowdiv
 
-        ' nyquist is the number of samples copied, one wave's samples times the repeat count. The
+        ' NoOfSamples is the number of samples copied, one wave's samples times the repeat count. The
         ' transform runs over nowdiv points, which is at least this many in the range above, so
         ' the points after them are padding.
-        nyquist = NoOfDataOfOneWave * repeats
+        NoOfSamples = NoOfDataOfOneWave * repeats
 
         Array.Clear(FFT1y, 0, nowdiv)
         Array.Clear(FFT1x, 0, nowdiv)
@@ -607,27 +607,27 @@ Partial Public Class Form1
         ' XOP. Reorder the list and these cases together.
         Select Case ListBox1.SelectedIndex
             Case 0  'source pulse   original 
-                Array.Copy(XX, FFT1x, nyquist)
+                Array.Copy(XX, FFT1x, NoOfSamples)
             Case 1  'mematr intgr.  CR*ZCO
-                Array.Copy(XCR, FFT1x, nyquist)
+                Array.Copy(XCR, FFT1x, NoOfSamples)
             Case 2  'mem inside  
-                Array.Copy(XIP, FFT1x, nyquist)
+                Array.Copy(XIP, FFT1x, NoOfSamples)
             Case 3  'mem out delay  CR*ZC0
-                Array.Copy(XOP, FFT1x, nyquist)
+                Array.Copy(XOP, FFT1x, NoOfSamples)
             Case 4  'out xtal 
-                Array.Copy(XDO, FFT1x, nyquist)
+                Array.Copy(XDO, FFT1x, NoOfSamples)
             Case 5  'out couplant 
-                Array.Copy(XCO, FFT1x, nyquist)
+                Array.Copy(XCO, FFT1x, NoOfSamples)
             Case 6  'LOAD at crystal
-                Array.Copy(XDI, FFT1x, nyquist)
+                Array.Copy(XDI, FFT1x, NoOfSamples)
             Case 7  'current at crystal
-                Array.Copy(XXI, FFT1x, nyquist)
+                Array.Copy(XXI, FFT1x, NoOfSamples)
             Case 8  'charge
-                Array.Copy(XII, FFT1x, nyquist)
+                Array.Copy(XII, FFT1x, NoOfSamples)
             Case 9  'amp in/out
-                Array.Copy(XAI, FFT1x, nyquist)
+                Array.Copy(XAI, FFT1x, NoOfSamples)
             Case Else
-                Array.Copy(XX, FFT1x, nyquist)
+                Array.Copy(XX, FFT1x, NoOfSamples)
         End Select
 
 

@@ -224,7 +224,7 @@ Partial Public Class Form1
         If Val(TextBox19.Text) > 200 Then TextBox19.Text = 200
     End Sub
 
-    Private Sub TextBox119_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox19.TextChanged
+    Private Sub TextBox19_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox19.TextChanged
         If (bStartUpFlg = True) Then Exit Sub
         CalcAndDisp()
     End Sub

@@ -71,7 +71,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SetTextBox43()
 
-        Dim w As String, pos As Integer, selectitem As String
+        Dim selectitem As String
 
         If ListBox5.SelectedItem <> Nothing And Mid(ListBox5.SelectedItem, 1, 1) <> "-" Then
 
@@ -82,8 +82,7 @@ Partial Public Class Form1
             ' Mid is 1-based and the length equals the comma's position, so the comma is kept:
             ' "ab,cd" appends "ab," plus CrLf. With no comma InStr gives 0 and only the line break
             ' is appended.
-            w = Mid(selectitem, 1, InStr(selectitem, ",")) + vbCrLf
-            TextBox43.Text += w
+            TextBox43.Text += Mid(selectitem, 1, InStr(selectitem, ",")) + vbCrLf
         End If
 
     End Sub
@@ -180,10 +179,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox71_MouseWheel(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TextBox71.MouseWheel
-        Dim wdVal As Double
-
-        wdVal = Val(TextBox71.Text)
-
         TextBox71.Text = MouseWheelChangeTextData(TextBox71.Text, e.Delta, -0.5, 0.5)
 
     End Sub
@@ -296,15 +291,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox74_MouseWheel(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TextBox74.MouseWheel
-        Dim step1 As Double
+        Dim dValue As Double
 
-        step1 = Val(TextBox74.Text)
+        dValue = Val(TextBox74.Text)
         ' One wheel notch reports a Delta of 120, so it moves the value by 120 / 12000 = 0.01, the
         ' same step as the Up key.
-        step1 = step1 + e.Delta / 12000
-        If step1 < 0.01 Then step1 = 0.01
-        If step1 > 0.49 Then step1 = 0.49
-        TextBox74.Text = Format(step1, "0.00")
+        dValue = dValue + e.Delta / 12000
+        If dValue < 0.01 Then dValue = 0.01
+        If dValue > 0.49 Then dValue = 0.49
+        TextBox74.Text = Format(dValue, "0.00")
 
     End Sub
 
@@ -326,7 +321,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem36_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem36.Click
-        Dim result As String, result1 As String, result2 As String
+        Dim result As String, result1 As String
 
         If bStartUpFlg = True Then Exit Sub
 
@@ -540,14 +535,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox78_MouseWheel(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles TextBox78.MouseWheel
-        Dim step1 As Double
+        Dim dValue As Double
 
-        step1 = Val(TextBox78.Text)
+        dValue = Val(TextBox78.Text)
         ' One wheel notch of 120 moves the value by 0.1, matching the Up key step.
-        step1 = step1 + e.Delta / 1200
-        If step1 < 0.1 Then step1 = 0.1
-        If step1 > 99.9 Then step1 = 99.9
-        TextBox78.Text = Format(step1, "0.0")
+        dValue = dValue + e.Delta / 1200
+        If dValue < 0.1 Then dValue = 0.1
+        If dValue > 99.9 Then dValue = 99.9
+        TextBox78.Text = Format(dValue, "0.0")
 
     End Sub
 
@@ -684,14 +679,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TextBox81_MouseWheel(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles TextBox81.MouseWheel
-        Dim step1 As Double
+        Dim dValue As Double
 
-        step1 = Val(TextBox81.Text)
+        dValue = Val(TextBox81.Text)
         ' One wheel notch of 120 adds 0.1, the same as the Up key.
-        step1 = step1 + e.Delta / 1200
-        If step1 < 0.1 Then step1 = 0.1
-        If step1 > 100 Then step1 = 100
-        TextBox81.Text = Format(step1, "0.0")
+        dValue = dValue + e.Delta / 1200
+        If dValue < 0.1 Then dValue = 0.1
+        If dValue > 100 Then dValue = 100
+        TextBox81.Text = Format(dValue, "0.0")
 
     End Sub
 

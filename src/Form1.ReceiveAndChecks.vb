@@ -399,41 +399,33 @@ Partial Public Class Form1
 
     Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
         If bStartUpFlg = True Then Exit Sub
-        Dim wwMax, wwMin, wwRef As String
+        Dim sDelay, sSourceRef, sCableData As String
         Dim ss As String
-        Dim n As String()
-        ReDim n(4)
-        wwRef = TextBox46.Text & " : " & TextBox47.Text & " : " & TextBox48.Text
+        sCableData = TextBox46.Text & " : " & TextBox47.Text & " : " & TextBox48.Text
 
-        ss = InputBox("Please input X'mit.Cable Data as" & Chr(10) & " delay: rs : rt" & Chr(10) & "rs= refrection at Source" & Chr(10) & "rt=refrection at Transducer" & Chr(10) & "50ohm1m==4.7nS", "X'mit Cable", wwRef)
+        ss = InputBox("Please input X'mit.Cable Data as" & Chr(10) & " delay: rs : rt" & Chr(10) & "rs= refrection at Source" & Chr(10) & "rt=refrection at Transducer" & Chr(10) & "50ohm1m==4.7nS", "X'mit Cable", sCableData)
         ' A cancelled or emptied box, or one without two colons, leaves the cable data and the
         ' menu state unchanged.
         If Len(ss) = 0 Or UBound(Split(ss, ":")) < 2 Then Exit Sub
-        ' The entry is read as "delay : rs : rt". wwMax takes the delay, wwMin takes rs, and what
+        ' The entry is read as "delay : rs : rt". sDelay takes the delay, sSourceRef takes rs, and what
         ' is left in ss is rt.
-        wwMax = Mid(ss, 1, InStr(ss, ":") - 1) : ss = Mid(ss, InStr(ss, ":") + 1)
-        wwMin = Mid(ss, 1, InStr(ss, ":") - 1) : ss = Mid(ss, InStr(ss, ":") + 1)
-        If Not (IsNumeric(wwMax) And IsNumeric(wwMin) And IsNumeric(ss)) Then Exit Sub
+        sDelay = Mid(ss, 1, InStr(ss, ":") - 1) : ss = Mid(ss, InStr(ss, ":") + 1)
+        sSourceRef = Mid(ss, 1, InStr(ss, ":") - 1) : ss = Mid(ss, InStr(ss, ":") + 1)
+        If Not (IsNumeric(sDelay) And IsNumeric(sSourceRef) And IsNumeric(ss)) Then Exit Sub
 
         ' Both reflection factors must lie strictly between -1 and 1. The delay is not
         ' range-checked here.
-        If Math.Abs(Val(wwMin)) >= 1 Or Math.Abs(Val(ss)) >= 1 Then
+        If Math.Abs(Val(sSourceRef)) >= 1 Or Math.Abs(Val(ss)) >= 1 Then
             MsgBox("-1 < [Refrect values] <1  !", MsgBoxStyle.Exclamation, "caution")
             Exit Sub
         End If
 
-        n(0) = Trim(wwMax)
-        n(1) = ":"
-        n(2) = Trim(wwMin)
-        n(3) = ":"
-        n(4) = Trim(ss)
-        wwRef = n(0) & n(1) & n(2) & n(3) & n(4)
         ' Routines that test bStartUpFlg exit at once while it is set. That keeps the three boxes
         ' and CheckBox28 from each starting a calculation, and a single CalcAndDisp runs once the
         ' flag is cleared.
         bStartUpFlg = True
-        TextBox46.Text = Trim(wwMax)
-        TextBox47.Text = Trim(wwMin)
+        TextBox46.Text = Trim(sDelay)
+        TextBox47.Text = Trim(sSourceRef)
         TextBox48.Text = Trim(ss)
         If ToolStripMenuItem19.Checked = True Then
             If MsgBox("Use X'mit Cable?", MsgBoxStyle.YesNo, "select") = MsgBoxResult.No Then

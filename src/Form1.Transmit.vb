@@ -18,7 +18,7 @@ Partial Public Class Form1
         If bStartUpFlg Then Exit Sub
         Call AllocateArrays()
         L = CInt(N * Val(TextBox15.Text))
-        nnx = CInt(Val(TextBox26.Text))
+        NoOfReflections = CInt(Val(TextBox26.Text))
         LargeScalePitch = 4 * Val(TextBox27.Text)
 
         '受信のみ / 2K,3K 読込データ: XCO は読み込んだ波形なので送信側は計算しない
@@ -120,7 +120,7 @@ Partial Public Class Form1
             tmp = XCR.Clone()
             Array.Clear(XCR, 0, XCR.Length)
             dc = CInt(Val(TextBox46.Text) * N)
-            For k = 0 To nnx
+            For k = 0 To NoOfReflections
                 Call AddDelayedWave(tmp, XCR, (1 + Val(TextBox48.Text)) * (Val(TextBox47.Text) * Val(TextBox48.Text)) ^ k, dc * (2 * k + 1), 0, False, L)
             Next k
         End If
@@ -144,7 +144,7 @@ Partial Public Class Form1
         If CheckBox30.Checked Then c = c * Exp(-PI * Val(TextBox56.Text) * 2 * dx / N)  'D=1/Q の往復損失
         sp = IIf(CheckBox41.Checked, Val(TextBox75.Text), 0)                         '音速分布
         Array.Clear(XIP, 0, XIP.Length)
-        For k = 0 To nnx
+        For k = 0 To NoOfReflections
             Call AddDelayedWave(XCR, XIP, -(1 - rb) * c ^ k, dx * (2 * k + 1), sp * dx * (2 * k + 1), CheckBox44.Checked, L)
             Call AddDelayedWave(XCR, XIP, -rb * (1 - rf) * c ^ k, dx * (2 * k + 2), sp * dx * (2 * k + 2), CheckBox44.Checked, L)
         Next k
@@ -160,7 +160,7 @@ Partial Public Class Form1
             spb = IIf(CheckBox32.Checked, Val(TextBox64.Text), 0)
             Call AddDelayedWave(tmp, XTB, -(1 - rb), 2 * Db, spb * 2 * Db, False, L)
             Call AddDelayedWave(tmp, XTB, -rb * (1 - rb), 4 * Db, spb * 4 * Db, False, L)
-            For k = 0 To nnx
+            For k = 0 To NoOfReflections
                 Call AddDelayedWave(XTB, XIP, c ^ k, dx * (2 * k + 1), sp * dx * (2 * k + 1), CheckBox44.Checked, L)
             Next k
         End If
@@ -175,7 +175,7 @@ Partial Public Class Form1
             Array.Clear(XOP, 0, XOP.Length)
             rp = (Zx - Ze) / (Zx + Ze)
             rn = (Zf - Ze) / (Zf + Ze)
-            For k = 0 To nnx
+            For k = 0 To NoOfReflections
                 Call AddDelayedWave(tmp, XOP, (1 + rn) * (rp * rn) ^ k, CInt(Val(TextBox67.Text) * N) * (2 * k + 1), 0, False, L)
             Next k
         End If
@@ -190,7 +190,7 @@ Partial Public Class Form1
             Zn = IIf(RadioButton7.Checked, Val(TextBox8.Text), Val(TextBox11.Text))
             rp = (Zp - Zd) / (Zp + Zd)
             rn = (Zn - Zd) / (Zn + Zd)
-            For k = 0 To nnx
+            For k = 0 To NoOfReflections
                 Call AddDelayedWave(XOP, XDO, (1 + rn) * (rp * rn) ^ k, dd * (2 * k + 1), 0, False, L)
             Next k
         End If
@@ -199,7 +199,7 @@ Partial Public Class Form1
             dc = CInt(Val(TextBox7.Text) * N)
             rp = (Val(TextBox5.Text) - Val(TextBox8.Text)) / (Val(TextBox5.Text) + Val(TextBox8.Text))
             rn = (Val(TextBox11.Text) - Val(TextBox8.Text)) / (Val(TextBox11.Text) + Val(TextBox8.Text))
-            For k = 0 To nnx
+            For k = 0 To NoOfReflections
                 Call AddDelayedWave(XDO, XCO, (1 + rn) * (rp * rn) ^ k, dc * (2 * k + 1), 0, False, L)
             Next k
         Else
@@ -232,7 +232,7 @@ Partial Public Class Form1
             ReDim w(CInt(6 * spread))
             j0 = -CInt(3 * spread)
             For j = 0 To UBound(w)
-                w(j) = NominalDistribution(0, spread, j + j0)
+                w(j) = NormalDistribution(0, spread, j + j0)
             Next j
         End If
         For j = 0 To UBound(w)

@@ -231,10 +231,10 @@ Partial Public Class Form1
     Const maxdata As Double = 32768.0           ''+++20170525 (A) make a constant 32768 variable (maxdata)
 
     ''' <summary>
-    ''' nnx is a form-level Integer starting at 0. Its value carries over from one event to the
+    ''' NoOfReflections is a form-level Integer starting at 0. Its value carries over from one event to the
     ''' next.
     ''' </summary>
-    Dim nnx As Integer
+    Dim NoOfReflections As Integer
     ''++20170817 (S) Bug fix for #239
     Dim NoOfDataOfOneWave As Double
 

@@ -19,7 +19,7 @@ Module Functions1
     End Function
 
     Public Function StandardDistribution(ByVal x As Double) As Double
-        Return NominalDistribution(0.0#, 1.0#, x)
+        Return NormalDistribution(0.0#, 1.0#, x)
     End Function
 
     Public Function HypergeometricDistribution(ByVal N As Integer, ByVal K As Integer, ByVal m As Integer, ByVal j As Integer) As Double
@@ -48,13 +48,13 @@ Module Functions1
         LogNormalDistribution = 1 / (Sqrt(2 * PI) * s * x) * Exp(-1 * ((Log(x) - u) ^ 2) / (2.0 * s * s))
     End Function
 
-    Public Function NominalDistribution(ByVal U As Double, ByVal s As Double, ByVal x As Double) As Double
+    Public Function NormalDistribution(ByVal U As Double, ByVal s As Double, ByVal x As Double) As Double
         If s <= 0.0# Then
-            NominalDistribution = -1.0
+            NormalDistribution = -1.0
             Exit Function
         End If
         ' At x = U this is 1/(√(2π)·s), about 0.3989/s.
-        NominalDistribution = 1 / Sqrt(2 * PI) / s * Exp(-1 * ((x - U) ^ 2) / 2 / s / s)
+        NormalDistribution = 1 / Sqrt(2 * PI) / s * Exp(-1 * ((x - U) ^ 2) / 2 / s / s)
     End Function
 
     Public Function BinominalDistribution(ByVal N As Double, ByVal x As Double, ByVal p As Double) As Double
@@ -72,10 +72,10 @@ Module Functions1
             Exit Function
         End If
         ' For example, R=2, x=1 gives 2·e⁻²/1, about 0.2707.
-        PoisonDistribution = R ^ x * Exp(-R) / Factproal(x)
+        PoisonDistribution = R ^ x * Exp(-R) / LoopFactorial(x)
     End Function
 
-    Public Function Factoriala(ByVal N As Double) As Double
+    Public Function StirlingFactorial(ByVal N As Double) As Double
         Dim fact As Double = 1.0#
         If N < 0.0# Then
             fact = -1.0#
@@ -83,10 +83,10 @@ Module Functions1
             ' Stirling's approximation. N=5 gives about 118.02 against the exact 120.
             fact = Sqrt(2 * PI * N) * (N / E) ^ N
         End If
-        Factoriala = fact
+        StirlingFactorial = fact
     End Function
 
-    Public Function Factproal(ByVal N As Double) As Double
+    Public Function LoopFactorial(ByVal N As Double) As Double
         Dim fact As Double = 1.0#
         Dim i As Integer
 
@@ -95,7 +95,7 @@ Module Functions1
             fact = fact * i
         Next i
 
-        Factproal = fact
+        LoopFactorial = fact
     End Function
 
     Public Function Combination(ByVal N As Double, ByVal r As Double) As Double
@@ -239,7 +239,7 @@ Module Functions1
 
 
     End Sub
-    Sub DrawData(ByRef pic As PictureBox, ByRef x() As Double, ByVal S As Integer, ByVal N As Integer, ByVal M As Integer, ByVal cl As Color, ByVal max As Double, ByVal min As Double, ByVal GraphLabel As String, ByVal NS As Integer, ByVal NN As Integer, ByVal cnn As Color)
+    Sub DrawData(ByRef pic As PictureBox, ByRef x() As Double, ByVal S As Integer, ByVal N As Integer, ByVal M As Integer, ByVal cl As Color, ByVal max As Double, ByVal min As Double, ByVal GraphLabel As String, ByVal NS As Integer, ByVal NN As Integer, ByVal TickColor As Color)
         Dim idx, i As Integer
         Dim t As Double
         Dim gr As Graph
@@ -251,10 +251,10 @@ Module Functions1
             ' Long ticks mark positions where i·M−NS is a multiple of NN, so NN must be nonzero.
             ' For example, M=25 (after /4), NS=0, NN=100 makes i=4 long.
             If (i * M - NS) Mod NN = 0 Then
-                gr.Line(i * M, -(max - min) / 20, i * M, (max - min) / 20, cnn, 1)
+                gr.Line(i * M, -(max - min) / 20, i * M, (max - min) / 20, TickColor, 1)
 
             Else
-                gr.Line(i * M, -(max - min) / 40, i * M, (max - min) / 40, cnn, 1)
+                gr.Line(i * M, -(max - min) / 40, i * M, (max - min) / 40, TickColor, 1)
             End If
 
         Next i

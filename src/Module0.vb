@@ -38,25 +38,25 @@ Module Module0
     End Sub
 
 
-    Public Sub CalcFIRfilter(ByVal RCfactor As Integer, ByVal iWaveLength As Integer, ByVal iWaveResolution As Integer, ByRef Data() As Double, ByVal h() As Double)
+    Public Sub CalcFIRfilter(ByVal NoOfTaps As Integer, ByVal iWaveLength As Integer, ByVal iWaveResolution As Integer, ByRef Data() As Double, ByVal h() As Double)
         Dim i, j, k As Long
         Dim m As Long
-        Dim FFtFact As Double
+        Dim TapSum As Double
         Dim sum As Double
 
-        For i = 0 To RCfactor - 1
-            FFtFact = FFtFact + h(i)
+        For i = 0 To NoOfTaps - 1
+            TapSum = TapSum + h(i)
         Next i
 
         For i = iWaveLength To 0 Step -1
             sum = 0
-            For j = 0 To RCfactor - 1
+            For j = 0 To NoOfTaps - 1
                 m = i - j
                 If m >= 0 Then
                     sum = sum + Data(m) * h(j)
                 End If
             Next j
-            Data(i) = sum / FFtFact
+            Data(i) = sum / TapSum
         Next i
 
     End Sub

@@ -233,52 +233,49 @@ Module mdFFT
     End Sub
 
     ''' <summary>
-    ''' In-place radix-2 transform; N must be a power of two. x2 records where each slot's result
+    ''' In-place radix-2 transform; N must be a power of two. dest records where each slot's result
     ''' belongs so the bit-reversal pass can reorder afterwards. id must be +1 or -1: only the sine
     ''' uses id, so its sign picks the twiddle direction, and any other magnitude breaks the unit
     ''' twiddle.
     ''' </summary>
     Public Sub calcFFT(ByRef x() As Double, ByRef y() As Double, ByVal N As Integer, ByVal id As Integer)
 
-        Dim p As Integer
         Dim k As Integer
         Dim v As Integer
-        Dim theta As Double, argc As Double, args As Double
+        Dim theta As Double, wr As Double, wi As Double
         Dim modr As Double, modi As Double
-        Dim i As Integer, Min As Integer
+        Dim i As Integer, HalfSpan As Integer
         Dim j As Integer, LoopCounter As Integer
-        Dim x2() As Double
-        ReDim x2(N)
+        Dim dest() As Double
+        ReDim dest(N)
 
 
         For i = 0 To N - 1
-            x2(i) = 0
+            dest(i) = 0
         Next
 
-        Min = N / 2
+        HalfSpan = N / 2
         theta = 2 * Math.PI / N
-        ' Min halves each stage, for example N=8 gives 4, 2, 1, so there are log2(N) butterfly
+        ' HalfSpan halves each stage, for example N=8 gives 4, 2, 1, so there are log2(N) butterfly
         ' stages.
-        Do Until Min < 1
-            For LoopCounter = 0 To N - 1 Step 2 * Min
-                p = N / 4
-                v = x2(LoopCounter) / 2
-                j = v + N / 2
-                argc = Math.Cos(theta * v)
-                args = Math.Sin(id * theta * v)
-                For i = LoopCounter To LoopCounter + Min - 1
-                    k = i + Min
-                    modr = x(k) * argc - y(k) * args
-                    modi = y(k) * argc + x(k) * args
+        Do Until HalfSpan < 1
+            For LoopCounter = 0 To N - 1 Step 2 * HalfSpan
+                v = dest(LoopCounter) / 2
+                wr = Math.Cos(theta * v)
+                wi = Math.Sin(id * theta * v)
+                For i = LoopCounter To LoopCounter + HalfSpan - 1
+                    k = i + HalfSpan
+                    modr = x(k) * wr - y(k) * wi
+                    modi = y(k) * wr + x(k) * wi
                     x(k) = x(i) - modr
                     y(k) = y(i) - modi
                     x(i) = x(i) + modr
                     y(i) = y(i) + modi
-                    x2(i) = v
-                    x2(k) = v + N / 2
+                    dest(i) = v
+                    dest(k) = v + N / 2
                 Next
             Next
-            Min = Min / 2
+            HalfSpan = HalfSpan / 2
         Loop
         ' A negative id scales by 1/N, so a forward then inverse pass returns the input.
         If id < 0 Then
@@ -288,7 +285,7 @@ Module mdFFT
             Next
         End If
         For i = 0 To N - 1
-            j = x2(i)
+            j = dest(i)
             ' Swapping only when i < j moves each pair once; swapping again would undo it.
             If i < j Then
                 modr = x(i)
