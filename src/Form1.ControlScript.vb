@@ -19,18 +19,18 @@ Partial Public Class Form1
         ' Deletes every CR and joins the text on either side, so "A:1,<CR><LF>B:2," becomes
         ' "A:1,B:2," after the LF pass too. sItem is only scratch space here, but whatever it
         ' holds afterwards is still seen by the END test on the first pass.
-        Do While (InStr(sContScript, Chr(13)))
-            sItem = Mid(sContScript, 1, InStr(sContScript, Chr(13)) - 1)
-            sContScript = sItem & Mid(sContScript, InStr(sContScript, Chr(13)) + 1)
+        Do While (InStr(sContScript, vbCr))
+            sItem = Mid(sContScript, 1, InStr(sContScript, vbCr) - 1)
+            sContScript = sItem & Mid(sContScript, InStr(sContScript, vbCr) + 1)
         Loop
         ' Same joining for LF, so scripts saved with CR, LF or CRLF line ends all parse alike.
-        Do While (InStr(sContScript, Chr(10)))
-            sItem = Mid(sContScript, 1, InStr(sContScript, Chr(10)) - 1)
-            sContScript = sItem & Mid(sContScript, InStr(sContScript, Chr(10)) + 1)
+        Do While (InStr(sContScript, vbLf))
+            sItem = Mid(sContScript, 1, InStr(sContScript, vbLf) - 1)
+            sContScript = sItem & Mid(sContScript, InStr(sContScript, vbLf) + 1)
         Loop
-        Do While (InStr(sContScript, Chr(13) & Chr(10)))
-            sItem = Mid(sContScript, 1, InStr(sContScript, Chr(13) & Chr(10)) - 1)
-            sContScript = sItem & Mid(sContScript, InStr(sContScript, Chr(13) & Chr(10)) + 1)
+        Do While (InStr(sContScript, vbCrLf))
+            sItem = Mid(sContScript, 1, InStr(sContScript, vbCrLf) - 1)
+            sContScript = sItem & Mid(sContScript, InStr(sContScript, vbCrLf) + 1)
         Loop
 
         ' Pairs are consumed only while a comma remains, so text after the last comma is never

@@ -213,7 +213,7 @@ Partial Public Class Form1
         ' rounds it to a whole number. TextChanged then holds it to 1–4.
         If Math.Abs(a) <= 30 Then
             a = a + e.Delta / 120.0
-            a = CType(a, Long) \ 1 * 1
+            a = CType(a, Long)
         End If
         TextBox27.Text = Format(a, "0")
     End Sub
@@ -451,7 +451,7 @@ Partial Public Class Form1
             a = CType(10.0 * a, Long) \ 1 * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
-            a = CType(a, Long) \ 1 * 1
+            a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
             a = CType(a, Long) \ 10 * 10
@@ -511,7 +511,7 @@ Partial Public Class Form1
             a = CType(10.0 * a, Long) \ 1 * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
-            a = CType(a, Long) \ 1 * 1
+            a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
             a = CType(a, Long) \ 10 * 10
@@ -566,7 +566,7 @@ Partial Public Class Form1
             a = CType(10.0 * a, Long) \ 1 * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
-            a = CType(a, Long) \ 1 * 1
+            a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
             a = CType(a, Long) \ 10 * 10
@@ -621,7 +621,7 @@ Partial Public Class Form1
             a = CType(10.0 * a, Long) \ 1 * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
-            a = CType(a, Long) \ 1 * 1
+            a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
             a = CType(a, Long) \ 10 * 10

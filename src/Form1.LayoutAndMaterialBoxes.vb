@@ -56,7 +56,7 @@ Partial Public Class Form1
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If bStartUpFlg = True Then Exit Sub
         ' Panes are resized before DisplayGraphs so the graphs are drawn at the new sizes.
-        FormSizePosAdjust(150)
+        FormSizePosAdjust(Form1Space)
         DisplayGraphs()
     End Sub
     Sub FormSizePosAdjust(ByVal TopPos As Single)

@@ -17,8 +17,8 @@ Partial Public Class Form1
         SameNameProcesses = System.Diagnostics.Process.GetProcessesByName(crProcess)
         '同じプロセスがある場合　続けますか？
         If SameNameProcesses.Length > 1 Then
-            ' OK continues and Cancel ends. Chr(13) breaks the message into lines.
-            mResult = MsgBox("既に起動しています。" + Chr(13) + "このまま続けますか？Yes" + Chr(13) + "中止しますか？Cancel", MsgBoxStyle.OkCancel, "選択")
+            ' OK continues and Cancel ends. vbCr breaks the message into lines.
+            mResult = MsgBox("既に起動しています。" + vbCr + "このまま続けますか？Yes" + vbCr + "中止しますか？Cancel", MsgBoxStyle.OkCancel, "選択")
             ' End stops the process at once, without running the rest of this routine or the form
             ' closing events.
             If mResult = vbCancel Then
@@ -497,7 +497,7 @@ Partial Public Class Form1
 
 
         'フォームサイズ、位置の再調整 
-        FormSizePosAdjust(150)
+        FormSizePosAdjust(Form1Space)
 
         'デフォルト値
         Me.Text = Me.Text & "  (C)Sample Works Inc."

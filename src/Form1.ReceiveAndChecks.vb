@@ -84,7 +84,7 @@ Partial Public Class Form1
 
     Private Sub HammingHanningHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HammingHanningHToolStripMenuItem.Click
         Dim ss As String
-        ss = InputBox("Please input Window type for FFT  " & Chr(13) & "Hamming,Hanning or Non", "Window type", FFTwinType)
+        ss = InputBox("Please input Window type for FFT  " & vbCr & "Hamming,Hanning or Non", "Window type", FFTwinType)
         ' Only the first three letters count, in any case. Other input keeps the current window,
         ' but the display is still recalculated.
         If StrConv(Mid(ss, 1, 3), vbUpperCase) = "HAM" Then FFTwinType = "Hamming"
@@ -94,13 +94,12 @@ Partial Public Class Form1
     End Sub
     Sub CalcFreqRespon()
         Dim jj As Integer
-        Dim n As Integer
         Dim Th, xScale As Double
         Dim NC As Integer
         Dim zp As Double
         Dim mxx As Double, mnn As Double
         Dim DrwType As String
-        Dim wType As String
+        Dim sScale As String
         zp = Val(TextBox71.Text)
         If CheckBox6.Checked = True Then
             NC = Val(TextBox28.Text) * NoOfDataOfOneWave
@@ -118,10 +117,9 @@ Partial Public Class Form1
         ' The loop stops at jj = 5 at the lowest, or leaves jj = 4 when nothing fits, so traces of
         ' 64 samples or fewer return here without drawing.
         If jj < 6 Then Exit Sub
-        ' n is the smallest power of two above the trace length, capped at 2^17. Example: 100
-        ' samples per wave and scale 10 give 1000, so jj = 9 (512 < 1000) and n = 1024.
-        n = 2 ^ (jj + 1)
-        FFTN = n
+        ' FFTN is the smallest power of two above the trace length, capped at 2^17. Example: 100
+        ' samples per wave and scale 10 give 1000, so jj = 9 (512 < 1000) and FFTN = 1024.
+        FFTN = 2 ^ (jj + 1)
         ' Every bin is cleared: the loop writes only the bins from NoOfDataOfOneWave/4 to four
         ' waves, and the response is read up to TextBox17 waves.
         Array.Clear(FFT2x, 0, FFT2x.Length)
@@ -131,7 +129,7 @@ Partial Public Class Form1
         ' replaced. Each pass drives the receive chain with a Gaussian sine for one NC value and
         ' stores the max and min of XAI at index NC. Example: 100 samples per wave sweeps NC from
         ' 25 to 400, so FFT2x and FFT2y need more than 400 entries.
-        For NC = CInt(CInt(NoOfDataOfOneWave) / 4) To (NoOfDataOfOneWave) * 4
+        For NC = CInt(NoOfDataOfOneWave) / 4 To (NoOfDataOfOneWave) * 4
             Array.Clear(XCI, 0, XCI.Length)
             Call FuncGenerate("GAUSIANSIN", maxdata, 0, xScale, Th, 0, 0, 0, XCI, NC, 0, 0, 0, zp, CheckBox38.Checked)
 
@@ -151,7 +149,7 @@ Partial Public Class Form1
         Call calcAbs(FFT2x, FFT2y, FFT2sp, FFTN)
 
         DrwType = "Frq.Resp.Coup=>Amp"
-        wType = "LINEAR"
+        sScale = "LINEAR"
         Call mdFFT.calcMaxMin(FFT2sp, FFTN, mxx, mnn)
         ' Debug mode only changes the background colour of the plot.
         If isDebug = True Then
@@ -161,14 +159,14 @@ Partial Public Class Form1
             End If
             Call DrawFFT(PictureBox11,
                          FFT2sp, FFTrange * FFTN / NoOfDataOfOneWave, FFTN / NoOfDataOfOneWave,
-                         cForeColor, "LINE", wType, mxx, mnn, DrwType)
+                         cForeColor, "LINE", sScale, mxx, mnn, DrwType)
 
         Else
             If CheckBox14.Checked = False Then
                 Call DrawDataCLEAR(PictureBox11, Color.Honeydew)
             End If
             Call DrawFFT(PictureBox11, FFT2sp, FFTrange * FFTN / NoOfDataOfOneWave,
-                        FFTN / NoOfDataOfOneWave, cForeColor, "LINE", wType, mxx, mnn, DrwType)
+                        FFTN / NoOfDataOfOneWave, cForeColor, "LINE", sScale, mxx, mnn, DrwType)
 
         End If
     End Sub
@@ -376,13 +374,13 @@ Partial Public Class Form1
         ' This warns when a layer covers fewer than two samples. Example: a crystal 0.015 thick at
         ' 100 samples per wave gives 1.5. The return stays "OK" when no layer is flagged.
         If NoOfDataOfOneWave * Val(TextBox3.Text) < 2 Then ss = "A)too thin Xtal,"
-        If Not RadioButton9.Checked And NoOfDataOfOneWave * Val(TextBox4.Text) < 2 Then ss = ss & Chr(13) & "B)too thin Delay,"
-        If Not RadioButton9.Checked And Not RadioButton8.Checked And NoOfDataOfOneWave * Val(TextBox7.Text) < 2 Then ss = ss & Chr(13) & "C)too thin Couplant,"
-        If CheckBox6.Checked = True And NoOfDataOfOneWave * Val(TextBox28.Text) < 2 Then ss = ss & Chr(13) & "D)too thin X'tal2,"
-        If Not RadioButton9.Checked And CheckBox7.Checked = True And NoOfDataOfOneWave * Val(TextBox29.Text) < 2 Then ss = ss & Chr(13) & "E)too thin Delay2,"
-        If Not RadioButton9.Checked And Not RadioButton8.Checked And CheckBox8.Checked = True And NoOfDataOfOneWave * Val(TextBox30.Text) < 2 Then ss = ss & Chr(13) & "F)too thin Couplant2,"
-        ' Chr(13) puts each flagged layer on its own line of the message.
-        If ss <> "" Then ChackDataCaution = ss & Chr(13) & "Please increse Resolution!"
+        If Not RadioButton9.Checked And NoOfDataOfOneWave * Val(TextBox4.Text) < 2 Then ss = ss & vbCr & "B)too thin Delay,"
+        If Not RadioButton9.Checked And Not RadioButton8.Checked And NoOfDataOfOneWave * Val(TextBox7.Text) < 2 Then ss = ss & vbCr & "C)too thin Couplant,"
+        If CheckBox6.Checked = True And NoOfDataOfOneWave * Val(TextBox28.Text) < 2 Then ss = ss & vbCr & "D)too thin X'tal2,"
+        If Not RadioButton9.Checked And CheckBox7.Checked = True And NoOfDataOfOneWave * Val(TextBox29.Text) < 2 Then ss = ss & vbCr & "E)too thin Delay2,"
+        If Not RadioButton9.Checked And Not RadioButton8.Checked And CheckBox8.Checked = True And NoOfDataOfOneWave * Val(TextBox30.Text) < 2 Then ss = ss & vbCr & "F)too thin Couplant2,"
+        ' vbCr puts each flagged layer on its own line of the message.
+        If ss <> "" Then ChackDataCaution = ss & vbCr & "Please increse Resolution!"
     End Function
     Function CheckData() As Boolean
         Dim ss As String
@@ -403,7 +401,7 @@ Partial Public Class Form1
         Dim ss As String
         sCableData = TextBox46.Text & " : " & TextBox47.Text & " : " & TextBox48.Text
 
-        ss = InputBox("Please input X'mit.Cable Data as" & Chr(10) & " delay: rs : rt" & Chr(10) & "rs= refrection at Source" & Chr(10) & "rt=refrection at Transducer" & Chr(10) & "50ohm1m==4.7nS", "X'mit Cable", sCableData)
+        ss = InputBox("Please input X'mit.Cable Data as" & vbLf & " delay: rs : rt" & vbLf & "rs= refrection at Source" & vbLf & "rt=refrection at Transducer" & vbLf & "50ohm1m==4.7nS", "X'mit Cable", sCableData)
         ' A cancelled or emptied box, or one without two colons, leaves the cable data and the
         ' menu state unchanged.
         If Len(ss) = 0 Or UBound(Split(ss, ":")) < 2 Then Exit Sub

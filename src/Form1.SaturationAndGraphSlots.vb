@@ -153,10 +153,9 @@ Partial Public Class Form1
     Private Sub ToolStripMenuItem44_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem44.Click
         '.. change X axis basic period 
         If bStartUpFlg Then Exit Sub
-        Dim s As String, ss As String
-        ss = TextBox84.Text
+        Dim s As String
         ' Val returns 0 for non-numeric text, so such input fails the range check below.
-        s = InputBox("Please input Base Period" & vbLf & " 1 is normal:  0.05...9.99" & vbLf & "Power On => set to 1 !!", "Base Period", ss)
+        s = InputBox("Please input Base Period" & vbLf & " 1 is normal:  0.05...9.99" & vbLf & "Power On => set to 1 !!", "Base Period", TextBox84.Text)
         If Len(s) = 0 Then
             Exit Sub
         End If
@@ -193,13 +192,12 @@ Partial Public Class Form1
     ''' leading space for non-negative numbers, which Trim removes.
     ''' </summary>
     Public Function ChangeText(s As String, e As Double, min As Double, max As Double, inc As Double) As String
-        Dim d As Double, ss As String
+        Dim d As Double
         d = Val(s)
         d = d + e / 120 * inc
         If d < min Then d = min
         If d > max Then d = max
-        ss = Trim(Str(d))
-        Return ss
+        Return Trim(Str(d))
     End Function
 
     Private Sub TextBox85_MouseWheel(sender As Object, e As MouseEventArgs) Handles TextBox85.MouseWheel

@@ -3,17 +3,16 @@ Imports System.Math
 Module Functions1
 
     Public Function VelocityDistribution(ByVal Type As String, ByVal v As Double, ByVal m As Double, ByVal T As Double) As Double
-        Dim piVal As Double = 3.141592653589793
         Dim f As Double = 0.0#
         If StrConv(Type, VbStrConv.Uppercase) = "ONE" Then 'ひとつだけの速度分布関数
             ' Maxwell–Boltzmann velocity density along one axis, with 1.3806488E-23 as the
             ' Boltzmann constant in J/K. Any Type other than "ONE" or "AVE", in any letter case,
             ' returns 0.
-            f = ((m / (2 * piVal * 1.3806488E-23 * T)) ^ 0.5) * Exp(-m * (v ^ 2) / (2 * 1.3806488E-23 * T))
+            f = ((m / (2 * PI * 1.3806488E-23 * T)) ^ 0.5) * Exp(-m * (v ^ 2) / (2 * 1.3806488E-23 * T))
         ElseIf StrConv(Type, VbStrConv.Uppercase) = "AVE" Then 'すべての速度の平均的な速度分布関数
             ' This is the speed density over three dimensions, so it carries the 4πv² factor and
             ' the exponent 1.5.
-            f = 4 * piVal * (v ^ 2) * ((m / (2 * piVal * 1.3806488E-23 * T)) ^ 1.5) * Exp(-m * (v ^ 2) / (2 * 1.3806488E-23 * T))
+            f = 4 * PI * (v ^ 2) * ((m / (2 * PI * 1.3806488E-23 * T)) ^ 1.5) * Exp(-m * (v ^ 2) / (2 * 1.3806488E-23 * T))
         End If
         VelocityDistribution = f
     End Function
@@ -129,10 +128,8 @@ Module Functions1
             Permutation = -1.0#
             Exit Function
         End If
-        Dim npr As Double
         ' N is Double, so this calls the Double overload. For example, P(5,2) = 120/6 = 20.
-        npr = Factorial(N) / Factorial(N - r)
-        Permutation = npr
+        Permutation = Factorial(N) / Factorial(N - r)
     End Function
 
     Public Function Factorial(ByVal aNumber As Double) As Double
@@ -175,13 +172,11 @@ Module Functions1
     Public Function MaxwellDistribution(ByVal v As Double, ByVal m As Double, ByVal T As Double) As Double
         ' This uses 1.3806504E-23, not the constant in VelocityDistribution, so results can differ
         ' from "AVE" in the last digits.
-        Dim f As Double = 4 * PI * (v ^ 2) * ((m / 2 / PI / 1.3806503999999998E-23 / T) ^ 1.5) * Exp(-m * (v ^ 2) / 2 / 1.3806503999999998E-23 / T)
-        MaxwellDistribution = f
+        MaxwellDistribution = 4 * PI * (v ^ 2) * ((m / 2 / PI / 1.3806503999999998E-23 / T) ^ 1.5) * Exp(-m * (v ^ 2) / 2 / 1.3806503999999998E-23 / T)
     End Function
 
     Public Function GaussDistribution(ByVal x As Double, ByVal m As Double, ByVal t2 As Double) As Double
-        Dim f As Double = 1 / Sqrt(2 * PI * t2) * Exp(-((x - m) ^ 2) / 2 / t2)
-        GaussDistribution = f
+        GaussDistribution = 1 / Sqrt(2 * PI * t2) * Exp(-((x - m) ^ 2) / 2 / t2)
     End Function
     '**********************************************************************************************************
 
@@ -210,7 +205,6 @@ Module Functions1
 
     Sub DrawData(ByRef pic As PictureBox, ByRef x() As Double, ByVal S As Integer, ByVal N As Integer, ByVal M As Integer, ByVal cl As Color, ByVal max As Double, ByVal min As Double, ByVal GraphLabel As String)
         Dim idx, i As Integer
-        Dim t As Double
         Dim gr As Graph
         gr = New Graph(pic, 0.0#, N - 1, min, max, 20, 20)
         ' Ticks are placed every quarter of M, rounded to an Integer. M=100 gives 25. M/4 must
@@ -225,7 +219,6 @@ Module Functions1
         gr.PutAPoint(0.0#, x(0 + S), cl, 1)
 
         For idx = 0 To N - 1
-            t = CDbl(idx)
             gr.LineTo(idx, x(idx + S), cl, 1)
         Next idx
         If cl = Color.Orange Then
@@ -241,7 +234,6 @@ Module Functions1
     End Sub
     Sub DrawData(ByRef pic As PictureBox, ByRef x() As Double, ByVal S As Integer, ByVal N As Integer, ByVal M As Integer, ByVal cl As Color, ByVal max As Double, ByVal min As Double, ByVal GraphLabel As String, ByVal NS As Integer, ByVal NN As Integer, ByVal TickColor As Color)
         Dim idx, i As Integer
-        Dim t As Double
         Dim gr As Graph
         gr = New Graph(pic, 0.0#, N - 1, min, max, 20, 20)
         M = M / 4
@@ -261,7 +253,6 @@ Module Functions1
         gr.PutAPoint(0.0#, x(0 + S), cl, 1)
 
         For idx = 0 To N - 1
-            t = CDbl(idx)
             gr.LineTo(idx, x(idx + S), cl, 1)
         Next idx
         If cl = Color.Orange Then
@@ -277,12 +268,11 @@ Module Functions1
     '----------------------------------------------------------------------------------------------------------------------
     Sub FuncGenerate(ByVal sType As String, ByVal maxdata As Double, ByVal Delay As Double, ByVal NumberOfLamda As Double, ByVal A As Double, ByVal B As Double, ByVal C As Double, ByVal D As Double, ByRef x() As Double, ByVal M As Double, ByVal tr As Double, ByVal tf As Double, ByVal Duty As Double, ByVal Asymm As Double, ByVal bUOShoot As Boolean)
         Dim tc As Integer
-        Dim n, nTotal, nTotal2, te, N_base, N_under, dr As Integer
+        Dim n, nTotal2, te, N_base, N_under, dr As Integer
         Dim L() As Double
         Dim rndi As Double
         Dim i As Integer
         Dim y As Double
-        Dim amount As Double
 
         ' The overshoot width is 5% of M. M=200 gives 10 samples.
         N_base = Int(M * 0.05)
@@ -293,11 +283,8 @@ Module Functions1
         dr = Int(tr * M)
         te = Int(tf * M)
         tc = CInt(Delay)
-        amount = NumberOfLamda
-        ' amount equals NumberOfLamda, so nTotal is its square. NumberOfLamda=3 and M=100 give
-        ' nTotal=9 and nTotal2=300.
-        nTotal = CInt(amount * (NumberOfLamda))
-        nTotal2 = CInt(amount * M)
+        ' NumberOfLamda=3 and M=100 give nTotal2=300.
+        nTotal2 = CInt(NumberOfLamda * M)
 
         '0にしておく  データ発生前
         For n = 0 To tc
@@ -565,9 +552,9 @@ Module Functions1
         ElseIf s = "SAVGO" Then
             ' For DW=2, g = 35, giving the weights 17/35 at the centre, 12/35 at ±1 and −3/35 at
             ' ±2, which sum to 1.
-            g = (4 * CDbl(DW) ^ 2 - 1.0) * (2.0 * DW + 3.0) / 3.0
+            g = (4 * DW ^ 2 - 1.0) * (2.0 * DW + 3.0) / 3.0
             For i = -DW To DW
-                w(DW + i) = (3.0 * DW * (DW + 1.0) - 1 - 5 * CDbl(i) ^ 2) / g
+                w(DW + i) = (3.0 * DW * (DW + 1.0) - 1 - 5 * i ^ 2) / g
             Next i
         ElseIf s = "RC" Then
             For i = -DW To 0
@@ -583,7 +570,7 @@ Module Functions1
         ElseIf s = "INTEG" Then
             For i = -DW To DW
                 ' The weights rise from −1 to 1 and are 0 at the centre.
-                w(DW + i) = CDbl(i) / DW
+                w(DW + i) = i / DW
             Next i
         End If
 

@@ -245,7 +245,7 @@ Module Module0
         End If
         m = Val(Mid(sx, 1, 4))
         rr = Math.Log10(m) * type
-        rr = CDbl(Math.Round(rr, 0)) / type
+        rr = Math.Round(rr, 0) / type
         m = 10 ^ rr * 10 ^ (Val(Mid(sx, 6)))
 
         If nega = True Then m = -m
@@ -272,13 +272,13 @@ Module Module0
             val1 = val1 + e / 12000
         ElseIf (Math.Abs(val1) <= 0.3) Then
             val1 = val1 + e / 12000
-            val1 = CDbl(CLng(val1 * 100)) / 100
+            val1 = CLng(val1 * 100) / 100
         ElseIf (Math.Abs(val1) <= 3) Then
             val1 = val1 + e / 1200
-            val1 = CDbl(CLng(val1 * 10)) / 10
+            val1 = CLng(val1 * 10) / 10
         ElseIf (Math.Abs(val1) <= 30) Then
             val1 = val1 + e / 120
-            val1 = CDbl(CLng(val1)) / 1
+            val1 = CLng(val1)
         ElseIf (Math.Abs(val1) <= 300) Then
             val1 = val1 + e / 12
             val1 = CLng(val1) \ 10 * 10

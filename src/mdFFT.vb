@@ -1,12 +1,11 @@
 Module mdFFT
     Public Sub CalcFilter(ByVal s, ByRef x, ByRef y, ByRef x2, ByRef y2, ByVal HPf, ByVal LPf, ByVal N, ByVal M, ByVal delay)
 
-        Dim phi0 As Double, Tpi As Double, HPf2 As Integer, LPf2 As Integer, phi As Double, amp As Double
+        Dim phi0 As Double, HPf2 As Integer, LPf2 As Integer, phi As Double, amp As Double
         Dim a As Integer
 
         phi0 = -delay * (-HPf * 3.1415 / CDbl(M) + 1 / LPf / CDbl(M))
 
-        Tpi = 2 * Math.PI / N
 
         ' Converts a frequency to a bin index. For example HPf=300, N=1024, M=8000 gives 38.4,
         ' stored as 38. LPf must map to bin 1 or above, since LPf2 is a divisor below.
