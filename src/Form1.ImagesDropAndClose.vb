@@ -23,11 +23,10 @@ Partial Public Class Form1
             'OKをクリックしたとき
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The extension is compared in lower case, so "photo.BMP" is taken too.
-                If LCase(Path.GetExtension(.FileName)) = ".bmp" Or
+                If Not (LCase(Path.GetExtension(.FileName)) = ".bmp" Or
                     LCase(Path.GetExtension(.FileName)) = ".jpg" Or
                     LCase(Path.GetExtension(.FileName)) = ".gif" Or
-                    LCase(Path.GetExtension(.FileName)) = ".tif" Then
-                Else
+                    LCase(Path.GetExtension(.FileName)) = ".tif") Then
                     MsgBox("BPM,JPGを指定ください。", , "注意")
                     Exit Sub
                 End If
