@@ -439,25 +439,25 @@ Partial Public Class Form1
             a = a + e.Delta / 12000000.0
         ElseIf Math.Abs(a) <= 0.007 Then
             a = a + e.Delta / 1200000.0
-            a = CType(10000.0 * a, Long) \ 1 * 0.0001
+            a = CType(10000.0 * a, Long) * 0.0001
         ElseIf Math.Abs(a) <= 0.07 Then
             a = a + e.Delta / 120000.0
-            a = CType(1000.0 * a, Long) \ 1 * 0.001
+            a = CType(1000.0 * a, Long) * 0.001
         ElseIf Math.Abs(a) <= 0.7 Then
             a = a + e.Delta / 12000.0
-            a = CType(100.0 * a, Long) \ 1 * 0.01
+            a = CType(100.0 * a, Long) * 0.01
         ElseIf Math.Abs(a) <= 7 Then
             a = a + e.Delta / 1200.0
-            a = CType(10.0 * a, Long) \ 1 * 0.1
+            a = CType(10.0 * a, Long) * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         ' "0.0e0" keeps two significant digits, so 0.51 is shown as "5.1e-1". The text is reparsed
         ' by Val, and that shortened value is what is stored.
@@ -499,25 +499,25 @@ Partial Public Class Form1
             a = a + e.Delta / 12000000.0
         ElseIf Math.Abs(a) <= 0.007 Then
             a = a + e.Delta / 1200000.0
-            a = CType(10000.0 * a, Long) \ 1 * 0.0001
+            a = CType(10000.0 * a, Long) * 0.0001
         ElseIf Math.Abs(a) <= 0.07 Then
             a = a + e.Delta / 120000.0
-            a = CType(1000.0 * a, Long) \ 1 * 0.001
+            a = CType(1000.0 * a, Long) * 0.001
         ElseIf Math.Abs(a) <= 0.7 Then
             a = a + e.Delta / 12000.0
-            a = CType(100.0 * a, Long) \ 1 * 0.01
+            a = CType(100.0 * a, Long) * 0.01
         ElseIf Math.Abs(a) <= 7 Then
             a = a + e.Delta / 1200.0
-            a = CType(10.0 * a, Long) \ 1 * 0.1
+            a = CType(10.0 * a, Long) * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         TextBox34.Text = Format(a, "0.0e0")
         If Val(TextBox34.Text) < 0.0000000000001 Then TextBox34.Text = "1e-13"
@@ -554,25 +554,25 @@ Partial Public Class Form1
             a = a + e.Delta / 12000000.0
         ElseIf Math.Abs(a) <= 0.007 Then
             a = a + e.Delta / 1200000.0
-            a = CType(10000.0 * a, Long) \ 1 * 0.0001
+            a = CType(10000.0 * a, Long) * 0.0001
         ElseIf Math.Abs(a) <= 0.07 Then
             a = a + e.Delta / 120000.0
-            a = CType(1000.0 * a, Long) \ 1 * 0.001
+            a = CType(1000.0 * a, Long) * 0.001
         ElseIf Math.Abs(a) <= 0.7 Then
             a = a + e.Delta / 12000.0
-            a = CType(100.0 * a, Long) \ 1 * 0.01
+            a = CType(100.0 * a, Long) * 0.01
         ElseIf Math.Abs(a) <= 7 Then
             a = a + e.Delta / 1200.0
-            a = CType(10.0 * a, Long) \ 1 * 0.1
+            a = CType(10.0 * a, Long) * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         TextBox33.Text = Format(a, "0.0e0")
         If Val(TextBox33.Text) < 0.0000000000001 Then TextBox33.Text = "1e-13"
@@ -609,25 +609,25 @@ Partial Public Class Form1
             a = a + e.Delta / 12000000.0
         ElseIf Math.Abs(a) <= 0.007 Then
             a = a + e.Delta / 1200000.0
-            a = CType(10000.0 * a, Long) \ 1 * 0.0001
+            a = CType(10000.0 * a, Long) * 0.0001
         ElseIf Math.Abs(a) <= 0.07 Then
             a = a + e.Delta / 120000.0
-            a = CType(1000.0 * a, Long) \ 1 * 0.001
+            a = CType(1000.0 * a, Long) * 0.001
         ElseIf Math.Abs(a) <= 0.7 Then
             a = a + e.Delta / 12000.0
-            a = CType(100.0 * a, Long) \ 1 * 0.01
+            a = CType(100.0 * a, Long) * 0.01
         ElseIf Math.Abs(a) <= 7 Then
             a = a + e.Delta / 1200.0
-            a = CType(10.0 * a, Long) \ 1 * 0.1
+            a = CType(10.0 * a, Long) * 0.1
         ElseIf Math.Abs(a) <= 70 Then
             a = a + e.Delta / 120.0
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12.0
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         TextBox36.Text = Format(a, "0.0e0")
         If Val(TextBox36.Text) < 0.0000000000001 Then TextBox36.Text = "1e-13"

@@ -84,10 +84,10 @@ Partial Public Class Form1
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 300 Then
             a = a + e.Delta / 12
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         ' The 6..30 limits are applied when TextChanged fires on this assignment.
         TextBox15.Text = Format(a, "0")
@@ -295,10 +295,10 @@ Partial Public Class Form1
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         ' The value is shown with two significant digits, so 0.013 appears as "1.3e-2". The next
         ' wheel step starts from that rounded value.
@@ -360,10 +360,10 @@ Partial Public Class Form1
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         TextBox23.Text = Format(a, "0.0e0")
         ' The clamp is repeated after formatting, because the rounded text can fall outside
@@ -447,10 +447,10 @@ Partial Public Class Form1
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 700 Then
             a = a + e.Delta / 12
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         TextBox21.Text = Format(a, "0.0e0")
         ' The clamp is repeated after formatting, because the rounded text can fall outside
@@ -611,10 +611,10 @@ Partial Public Class Form1
             a = CType(a, Long)
         ElseIf Math.Abs(a) <= 300 Then
             a = a + e.Delta / 12
-            a = CType(a, Long) \ 10 * 10
+            a = (CType(a, Long) \ 10) * 10
         Else
             a = a + e.Delta / 1.2
-            a = CType(a, Long) \ 100 * 100
+            a = (CType(a, Long) \ 100) * 100
         End If
         ' One decimal is shown. The 0..50 limit and the 90% limit are applied in TextChanged.
         TextBox25.Text = Format(a, "0.0")

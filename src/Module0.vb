@@ -281,13 +281,13 @@ Module Module0
             val1 = CLng(val1)
         ElseIf (Math.Abs(val1) <= 300) Then
             val1 = val1 + e / 12
-            val1 = CLng(val1) \ 10 * 10
+            val1 = (CLng(val1) \ 10) * 10
         ElseIf (Math.Abs(val1) <= 3000) Then
             val1 = val1 + e / 1.2
-            val1 = CLng(val1) \ 10 * 10
+            val1 = (CLng(val1) \ 10) * 10
         Else
             val1 = val1 + e / 0.12
-            val1 = CLng(val1) \ 100 * 100
+            val1 = (CLng(val1) \ 100) * 100
         End If
 
         If (val1 < min) Then val1 = min

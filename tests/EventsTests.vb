@@ -60,6 +60,17 @@ Public Class EventsTests
         f.Close()
     End Sub
 
+    ' One wheel notch adds the band's step and rounds to it: 50 steps to 60, a gain of 1.0 to 1.1.
+    <Fact>
+    Public Sub AWheelNotchStepsTheValueByItsBand()
+        Assert.Equal("60", Module0.MouseWheelChangeTextData("50", 120, 0.01, 99.99))
+        Dim f = ShownForm1()
+        f.TextBox36.Text = "1.0"
+        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox36, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120)})
+        Assert.Equal("1.1e0", f.TextBox36.Text)
+        f.Close()
+    End Sub
+
     ' Save All Image captures the part of the form the screen shows (then asks for a file name).
     <Fact>
     Public Sub TheCaptureBehindSaveAllImageHoldsTheGraphs()
