@@ -3,9 +3,10 @@ Imports System.Reflection
 ' The jobs that the controls open, each reached through the control.
 Public Class EventsTests
 
-    ' Raises a mouse event of a control as a user's click would (OnMouseClick, OnMouseDoubleClick).
-    Private Shared Sub Mouse(ByVal c As Control, ByVal name As String)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+    ' Raises a mouse event of a control as a user's click would (OnMouseClick, OnMouseDoubleClick),
+    ' or a wheel turn of delta (OnMouseWheel).
+    Private Shared Sub Mouse(ByVal c As Control, ByVal name As String, Optional ByVal delta As Integer = 0)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, delta)})
     End Sub
 
     <Fact>
@@ -66,7 +67,7 @@ Public Class EventsTests
         Assert.Equal("60", Module0.MouseWheelChangeTextData("50", 120, 0.01, 99.99))
         Dim f = ShownForm1()
         f.TextBox36.Text = "1.0"
-        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox36, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120)})
+        Mouse(f.TextBox36, "OnMouseWheel", 120)
         Assert.Equal("1.1e0", f.TextBox36.Text)
         f.Close()
     End Sub
