@@ -411,7 +411,7 @@ Module Functions1
             Case "SQUARE" 'スクウェア
 
                 ' The loop covers the ON part (Duty·M), the fall time te and N_base more samples.
-                For n = 0 To Int(Duty * M) - 1 + te + N_base
+                For n = 0 To Min(Int(Duty * M) - 1 + te + N_base, maxdata - 1 - tc)
 
                     If bUOShoot = True Then
                         If dr = 0 Then

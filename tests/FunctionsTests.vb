@@ -72,6 +72,14 @@ Public Class FunctionsTests
         Assert.Equal(0.0, x(10 + 300))
     End Sub
 
+    ' An ON part longer than x stops at maxdata−1, as STEP and SPIKE do.
+    <Fact>
+    Public Sub SquareSourceWithALongOnPartStopsAtTheEndOfX()
+        Dim x(1000) As Double
+        Functions1.FuncGenerate("SQUARE", 1000, 10, 3, 1, 0, 0, 0, x, 100, 0, 0, 20, 0, False)
+        Assert.Equal(-1.0, x(999))
+    End Sub
+
     ' A constant input keeps its level through the smoothing filters, away from the ends.
     <Fact>
     Public Sub SmoothingFiltersKeepAConstantLevel()
